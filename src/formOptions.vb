@@ -12,7 +12,7 @@ Public Class formOptions
         ' characters for the conversion to succeed.
         Dim stringPath As Byte = (Application.StartupPath + "\data\themes\").ToString().Length()
         Dim h As System.IO.FileInfo
-        For Each dir In System.IO.Directory.GetDirectories(Application.StartupPath + "\data\themes\")
+        For Each dir As String In System.IO.Directory.GetDirectories(Application.StartupPath + "\data\themes\")
             cb_theme.Items.Add(dir.Substring(stringPath))
         Next
         ' A stored theme with no matching folder leaves the selection empty.

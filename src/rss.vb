@@ -530,7 +530,7 @@ Module rss
                 writer.WriteStartDocument()
                 writer.WriteStartElement("rssItemsSeries")
                 For Each item As rssItemSerie In rssItems
-                    If frm_main.replaceDate(CDate(item.dateReceived).AddDays(5)) >= frm_main.replaceDate(DateAndTime.Now) Then
+                    If Serie.replaceDate(CDate(item.dateReceived).AddDays(5)) >= Serie.replaceDate(DateAndTime.Now) Then
                         writer.WriteStartElement("item")
                         writer.WriteElementString("elementToMatch_Value", item.elementToMatchValue)
                         writer.WriteElementString("element1", IIf(Not IsNothing(item.element1_value), item.element1_value, ""))

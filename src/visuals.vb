@@ -78,7 +78,7 @@ Module visuals
         fileConfig = Application.StartupPath & "\data\SO2017.cfg"
         langPath = Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt"
         themePath = Application.StartupPath & "\data\themes\" & theme & "\theme.cfg"
-        themeImages = Application.StartupPath & "\data\themes\" & theme & "\"
+        themeImages = IO.Path.Combine(Application.StartupPath, "data", "themes", theme) & IO.Path.DirectorySeparatorChar
         sortText = ""
 
         'Select How to Sort List
@@ -382,10 +382,10 @@ Module visuals
 
         If IO.File.Exists(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner)) Then
             ' Image.FromFile keeps the file open while the image is alive.
-            tempSeasonFLP.BackgroundImage = Image.FromFile(Application.StartupPath & "\data\series\" & serie.id & "\" & IIf(serie.banner.Contains("/"), serie.banner.Replace("/", "\"), serie.banner))
+            tempSeasonFLP.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "data", "series", serie.id, serie.banner))
             tempSeasonFLP.BackgroundImageLayout = ImageLayout.Stretch
         Else
-            tempSeasonFLP.BackgroundImage = Image.FromFile(Application.StartupPath & "\data\themes\Error.jpg")
+            tempSeasonFLP.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "data", "themes", "Error.jpg"))
             tempSeasonFLP.BackgroundImageLayout = ImageLayout.Stretch
         End If
 
