@@ -33,7 +33,7 @@ Module apiCommand
         Try
             client.Headers("content-type") = "application/json"
             sendData = System.Text.Encoding.Default.GetBytes(JsonConvert.SerializeObject(sendInfo, Formatting.Indented))
-            reply = client.UploadData("https://api.thetvdb.com/login", "post", sendData)
+            reply = client.UploadData(readLineTextFile(fileConfig, 66) + "/login", "post", sendData)
             Dim thisResponde As String = System.Text.Encoding.Default.GetString(reply)
             client.Dispose()
 
@@ -59,7 +59,7 @@ Module apiCommand
     Public Function refreshToken() As String
         ' Returns an empty string on any failure without showing an error, so the caller decides
         ' whether to log in again.
-        Dim apiUrl As String = "https://api.thetvdb.com/refresh_token"
+        Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/refresh_token"
         Dim authentication As String = "Bearer " + apiToken
         Dim client As New System.Net.WebClient
         Dim reply As Byte()
@@ -98,7 +98,7 @@ Module apiCommand
             ' 4 ends the loop.
             If i <= no Then
 
-                Dim apiUrl As String = "https://api.thetvdb.com/series/" + seriesId + "/episodes?page=" + i.ToString
+                Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/series/" + seriesId + "/episodes?page=" + i.ToString
                 Dim authentication As String = "Bearer " + apiToken
                 Dim client As New System.Net.WebClient
                 Dim reply As Byte()
@@ -259,7 +259,7 @@ Module apiCommand
             Return episode
         End If
 
-        Dim apiUrl As String = "https://api.thetvdb.com/episodes/" + episode.id
+        Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/episodes/" + episode.id
         Dim authentication As String = "Bearer " + apiToken
         Dim client As New System.Net.WebClient
         Dim reply As Byte()
@@ -363,7 +363,7 @@ Module apiCommand
         'If the token isn't getted, return nothing
         If apiToken = "" Then Return toReturn
 
-        Dim apiUrl As String = "https://api.thetvdb.com/series/" + seriesId
+        Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/series/" + seriesId
         Dim authentication As String = "Bearer " + apiToken
         Dim client As New System.Net.WebClient
         Dim reply As Byte()
@@ -446,7 +446,7 @@ Module apiCommand
         Dim toReturn As New List(Of classActors)
 
         Try
-            Dim apiUrl As String = "https://api.thetvdb.com/series/" + serieId + "/actors"
+            Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/series/" + serieId + "/actors"
             Dim client As New System.Net.WebClient
             Dim reply As Byte()
 
@@ -492,7 +492,7 @@ Module apiCommand
         Dim toReturn As New List(Of String)
 
         Try
-            Dim apiUrl As String = "https://api.thetvdb.com/series/" + serieId + "/images/query?keyType=" + type
+            Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/series/" + serieId + "/images/query?keyType=" + type
             Dim client As New System.Net.WebClient
             Dim reply As Byte()
 
@@ -513,7 +513,7 @@ Module apiCommand
                     ' Only "series" and "season" results get the banner cache prefix. Other key
                     ' types come back as bare file names.
                     If type = "series" Or type = "season" Then
-                        typeImage = "http://thetvdb.com/banners/_cache/"
+                        typeImage = readLineTextFile(fileConfig, 67) + "_cache/"
                     End If
                     toReturn.Add(typeImage + bannerName)
                 End If
@@ -705,7 +705,7 @@ Module apiCommand
                             'Create subfolders
                             My.Computer.FileSystem.CreateDirectory(System.IO.Path.GetDirectoryName(bannerPath))
 
-                            wc.DownloadFile("http://thetvdb.com/banners/" + updatedSerie.banner, bannerPath)
+                            wc.DownloadFile(readLineTextFile(fileConfig, 67) + updatedSerie.banner, bannerPath)
                             wc.Dispose()
                         Catch ex As Exception
                             ' After any download failure the banner name is cleared, so the stored
@@ -861,7 +861,7 @@ Module apiCommand
                 'Create subfolders
                 My.Computer.FileSystem.CreateDirectory(System.IO.Path.GetDirectoryName(bannerPath))
 
-                wc.DownloadFile("http://thetvdb.com/banners/" + tempAddSerie.banner, bannerPath)
+                wc.DownloadFile(readLineTextFile(fileConfig, 67) + tempAddSerie.banner, bannerPath)
                 wc.Dispose()
             Catch ex As Exception
                 tempAddSerie.banner = ""
@@ -949,7 +949,7 @@ Module apiCommand
         Try
             ' The name is escaped so spaces and symbols stay inside the query value. Nothing is
             ' searched as an empty name.
-            Dim apiUrl As String = "https://api.thetvdb.com/search/series?name=" + Uri.EscapeDataString(If(varSerieName, ""))
+            Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/search/series?name=" + Uri.EscapeDataString(If(varSerieName, ""))
             Dim autentication As String = "Bearer " + apiToken
             Dim client As New System.Net.WebClient
             Dim reply As Byte()

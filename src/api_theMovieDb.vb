@@ -31,11 +31,11 @@ Module api_theMovieDb
 
         If queryType.ToLower = "airing_today" Then
             advancedSearch_limitResult = False
-            mainURLquery = "https://api.themoviedb.org/3/tv/airing_today?api_key=" & api_theMovieDb_key & "&language=en-US&page="
+            mainURLquery = readLineTextFile(fileConfig, 68) & "tv/airing_today?api_key=" & api_theMovieDb_key & "&language=en-US&page="
 
         ElseIf queryType.ToLower = "discover_recent" Then
             advancedSearch_limitResult = True
-            mainURLquery = "https://api.themoviedb.org/3/discover/tv?api_key=" & api_theMovieDb_key & "&language=en-US&sort_by=popularity.desc&timezone=America%2FNew_York&vote_average.gte=6&first_air_date.gte=2017&with_genres=&include_null_first_air_dates=false&page="
+            mainURLquery = readLineTextFile(fileConfig, 68) & "discover/tv?api_key=" & api_theMovieDb_key & "&language=en-US&sort_by=popularity.desc&timezone=America%2FNew_York&vote_average.gte=6&first_air_date.gte=2017&with_genres=&include_null_first_air_dates=false&page="
 
         ElseIf queryType.ToLower = "discover_advanced" Then
             ' get selected options fronm adacned tab
@@ -70,7 +70,7 @@ Module api_theMovieDb
                 advancedSearch_genres = ""
             End If
 
-            mainURLquery = "https://api.themoviedb.org/3/discover/tv?api_key=" & api_theMovieDb_key & "&language=en-US&sort_by=popularity.desc&timezone=America%2FNew_York&vote_average.gte=" & advancedSearch_rating & "&first_air_date.gte=" & advancedSearch_airdate & "&with_genres=" & advancedSearch_genres & "&include_null_first_air_dates=false&page="
+            mainURLquery = readLineTextFile(fileConfig, 68) & "discover/tv?api_key=" & api_theMovieDb_key & "&language=en-US&sort_by=popularity.desc&timezone=America%2FNew_York&vote_average.gte=" & advancedSearch_rating & "&first_air_date.gte=" & advancedSearch_airdate & "&with_genres=" & advancedSearch_genres & "&include_null_first_air_dates=false&page="
         End If
 
         ' A call made while a search is still running does not start a new one, but the fields
@@ -87,7 +87,7 @@ Module api_theMovieDb
     ''' </summary>
     Friend Function getTvGenres() As List(Of Genres)
         Dim temp_listOfGenres As New List(Of Genres)
-        Dim genresURL = "https://api.themoviedb.org/3/genre/tv/list?api_key=" & api_theMovieDb_key & "&language=en-US"
+        Dim genresURL = readLineTextFile(fileConfig, 68) & "genre/tv/list?api_key=" & api_theMovieDb_key & "&language=en-US"
         Dim wc As New Net.WebClient
         Dim response As Byte()
         Dim item As Object
@@ -284,7 +284,7 @@ Module api_theMovieDb
                     .Tag = serie.id
                     .Name = "discoverTv_pb_seriesBanner"
                     Try
-                        .ImageLocation = "https://image.tmdb.org/t/p/w154/" & serie.banner
+                        .ImageLocation = readLineTextFile(fileConfig, 69) & serie.banner
                         ' Adds 100 ms per show, so 20 shows add 2 seconds.
                         Threading.Thread.Sleep(100)
                     Catch ex As Exception
@@ -424,7 +424,7 @@ Module api_theMovieDb
     ''' </summary>
     Public Function discover_getTrailers(serieId As String) As List(Of Trailers)
         Dim tempTrailers As New List(Of Trailers)
-        Dim trailersURL = "https://api.themoviedb.org/3/tv/" & serieId & "/videos?api_key=" & api_theMovieDb_key & "&language=en-US"
+        Dim trailersURL = readLineTextFile(fileConfig, 68) & "tv/" & serieId & "/videos?api_key=" & api_theMovieDb_key & "&language=en-US"
         Dim wc As New Net.WebClient
         Dim response As Byte()
 

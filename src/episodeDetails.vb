@@ -50,7 +50,7 @@ Public Class episodeDetails
                     Try
                         ' Unlike the IMDB link, a failure to start the browser here is ignored
                         ' without a message.
-                        System.Diagnostics.Process.Start("http://thetvdb.com/banners/" + Episode.filename.ToString)
+                        System.Diagnostics.Process.Start(readLineTextFile(fileConfig, 67) + Episode.filename.ToString)
 
                     Catch ex As Exception
 

@@ -68,7 +68,7 @@ Public Class form_addSeries
                 If ser.banner <> "" Then
                     ' Banner values are paths relative to the database's banner URL; an empty one
                     ' falls back to the local placeholder.
-                    pb_banner.ImageLocation = "http://thetvdb.com/banners/" & ser.banner
+                    pb_banner.ImageLocation = readLineTextFile(fileConfig, 67) & ser.banner
                 Else
                     Dim s As New System.IO.FileStream(Application.StartupPath & "\data\imgs\emptyBanner.jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     pb_banner.Image = Image.FromStream(s)

@@ -483,7 +483,7 @@ Module rss
 
             If File.Exists(Application.StartupPath + "\data\temp\tempSONewsRSS.xml") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath + "\data\temp\tempSONewsRSS.xml")
             Dim webClientNews As New WebClient()
-            webClientNews.DownloadFile("http://news.example/1/feed", Application.StartupPath + "\data\temp\tempSONewsRSS.xml")
+            webClientNews.DownloadFile(readLineTextFile(fileConfig, 70), Application.StartupPath + "\data\temp\tempSONewsRSS.xml")
             Dim rss As New XmlDocument()
             rss.Load(Application.StartupPath + "\data\temp\tempSONewsRSS.xml")
             Dim channel As XmlNodeList = rss.SelectNodes("rss/channel/item")

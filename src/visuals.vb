@@ -1639,7 +1639,7 @@ Module visuals
                             If readLineTextFile(fileConfig, 47).ToLower = "true" Then
                                 If Not ep.filename = "" Then
                                     Try
-                                        frm_main.pnl_episodeDetails.pb_episodeBanner.ImageLocation = "http://thetvdb.com/banners/" & ep.filename.ToString
+                                        frm_main.pnl_episodeDetails.pb_episodeBanner.ImageLocation = readLineTextFile(fileConfig, 67) & ep.filename.ToString
                                     Catch exp As Exception
                                         showError("in loadEpisodeImage", "Couldn't load image: " & ep.filename.ToString)
                                     End Try

@@ -68,6 +68,12 @@ Public Module Harness
         End Get
     End Property
 
+    Friend ReadOnly Property Program As Global.SO_v5.My.MyProject.MyForms
+        Get
+            Return Global.SO_v5.My.MyProject.Forms
+        End Get
+    End Property
+
     Public Sub WaitIdle()
         WaitFor(Function() Not (visuals.bWorker_drawSeriesList.IsBusy Or visuals.bWorker_drawEpisodesList.IsBusy Or
                     apiCommand.bWorker_addSerie.IsBusy Or apiCommand.bWorker_updateDatabase.IsBusy Or
@@ -110,7 +116,7 @@ Public Module Harness
     End Sub
 
     ''' <summary>
-    ''' Writes data\series\id\id.xml. Each episode is "season;number;aired;viewed".
+    ''' Writes data\series\id\id.xml. Each episode is "season;number;aired;viewed", and ";id" may follow.
     ''' </summary>
     Public Sub WriteSerie(id As String, name As String, ParamArray episodes As String())
         Dim xml = <Data>
@@ -120,7 +126,7 @@ Public Module Harness
                       <Actor><actorId>1</actorId><actorName>Ann Actor</actorName><actorRole>Lead</actorRole><actorImage>actors/1.jpg</actorImage></Actor>
                       <%= From ep In episodes Let f = ep.Split(";"c) Select
                           <Episode><airedEpisodeNumber><%= f(1) %></airedEpisodeNumber><airedSeason><%= f(0) %></airedSeason>
-                              <episodeName>Ep <%= f(1) %></episodeName><firstAired><%= f(2) %></firstAired><id><%= id & f(0) & f(1) %></id>
+                              <episodeName>Ep <%= f(1) %></episodeName><firstAired><%= f(2) %></firstAired><id><%= If(f.Length > 4, f(4), id & f(0) & f(1)) %></id>
                               <lastUpdated>100</lastUpdated><viewed><%= f(3) %></viewed></Episode> %>
                   </Data>
         Directory.CreateDirectory(Path.Combine(DataPath, "series", id))
