@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class episodeDetails
 
-    Private Sub bt_episodeImdb_Click(sender As Object, e As System.EventArgs)
+    Private Sub bt_episodeImdb_Click(sender As Object, e As System.EventArgs) Handles bt_episodeImdb.Click
         If Not fileCommand.selectedSerieId = "" And Not fileCommand.selectedEpisode = _
             "" And Not fileCommand.selectedSeason = "" Then
             Dim epi As New Episode
@@ -60,7 +60,7 @@ Public Class episodeDetails
         End If
     End Sub
 
-    Private Sub bt_episodeImdb_MouseHover(sender As Object, e As System.EventArgs) Handles bt_episodeImdb.MouseHover, bt_episodeImdb.Click, lbl_saveEpComments.MouseHover
+    Private Sub bt_episodeImdb_MouseHover(sender As Object, e As System.EventArgs) Handles bt_episodeImdb.MouseHover, lbl_saveEpComments.MouseHover
         visuals.bt_serie_MouseHover(sender, e)
     End Sub
 

@@ -145,14 +145,24 @@ Public Module Harness
     Public ReadOnly Property Messages As New List(Of String)
     Private answerTimer As Windows.Forms.Timer
     Private answer As DialogResult
+    Private answerText As String
+
+    ''' <summary>
+    ''' Raises a control's Click as a mouse click would (a check box toggles first).
+    ''' </summary>
+    Public Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>
     ''' From now on every message box the program opens is answered with result, and its text kept
     ''' in Messages.
     ''' </summary>
-    Public Sub AnswerDialogs(result As DialogResult)
+    Public Sub AnswerDialogs(result As DialogResult, Optional text As String = Nothing)
         Messages.Clear()
         answer = result
+        answerText = text
         If answerTimer Is Nothing Then
             answerTimer = New Windows.Forms.Timer With {.Interval = 50}
             AddHandler answerTimer.Tick, AddressOf answerTimer_Tick
@@ -165,10 +175,15 @@ Public Module Harness
             If f.Modal Then
                 Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Messages.Add(If(text Is Nothing, f.Text, text.GetValue(f)))
+                Dim box = allControls(f).OfType(Of TextBox).FirstOrDefault
+                If box IsNot Nothing And answerText IsNot Nothing Then box.Text = answerText
                 f.DialogResult = answer
             End If
         Next
     End Sub
+    Public Function allControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(allControls(c)))
+    End Function
 #End Region
 
 #Region "Stand-in services"
