@@ -8,6 +8,10 @@ Public Class serieActorsImages
         flp_serieDetailsBanners.Controls.Clear()
         flp_serieDetailsSeasons.Controls.Clear()
         Dim serie As Serie = getSerie(serieId)
+        ' Both lists are asked for before any picture starts loading: a picture's load completes on
+        ' this thread, so it can't free its connection while a request here waits for one.
+        Dim banners As List(Of String) = getImagesFromJson(serieId, "series")
+        Dim seasons As List(Of String) = getImagesFromJson(serieId, "season")
 
         For Each actor As classActors In serie.actors
             Dim pnl_actor As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .Width = 110, .Height = 210}
@@ -15,10 +19,10 @@ Public Class serieActorsImages
             pnl_actor.Controls.Add(New Label With {.Text = actor.name & vbNewLine & actor.role, .Width = 100, .Height = 50, .ForeColor = theme_middleView_bt_textColor})
             flp_serieDetailsActorsMain.Controls.Add(pnl_actor)
         Next
-        For Each image As String In getImagesFromJson(serieId, "series")
+        For Each image As String In banners
             flp_serieDetailsBanners.Controls.Add(newPicture(image, 379, 70))
         Next
-        For Each image As String In getImagesFromJson(serieId, "season")
+        For Each image As String In seasons
             flp_serieDetailsSeasons.Controls.Add(newPicture(image, 100, 147))
         Next
 

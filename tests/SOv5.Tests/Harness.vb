@@ -151,7 +151,11 @@ Public Module Harness
     ''' Raises a control's Click as a mouse click would (a check box toggles first).
     ''' </summary>
     Public Sub Click(control As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Raise(control, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Public Sub Raise(control As Control, method As String, args As EventArgs)
+        control.GetType.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(control, {args})
         Application.DoEvents()
     End Sub
 
