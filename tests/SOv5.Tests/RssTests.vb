@@ -1,0 +1,100 @@
+''' <summary>
+''' The series feed, the news feed and the program's own news against the stand-in's feeds.
+''' </summary>
+Public Class RssTests
+    Private Sub followHarborLights(ParamArray episodes As String())
+        WriteSerie("7001", "Harbor Lights", episodes)
+        File.WriteAllLines(Path.Combine(DataPath, "series", "7001", "7001.cfg"), {"true", "true", "true", "harbor;lights", "s06e19"})
+        WriteSerie("7003", "Harbor Cats", "1;1;2019-04-02;false;7003001")
+        File.WriteAllLines(Path.Combine(DataPath, "series", "7003", "7003.cfg"), {"false", "false", "true", "Harbor;Cats", ""})
+        SetConfig(27, "true")
+        SetConfig(28, stubUrl & "feeds/series")
+    End Sub
+
+    Private Function listedTitles() As String()
+        Return Main.lb_rssSeries.Items.Cast(Of String).Select(Function(i) i.Substring(i.IndexOf(" > ") + 3)).OrderBy(Function(t) t).ToArray
+    End Function
+
+    <Fact>
+    Public Sub SeriesFeedListsKeywordMatchesAndKeepsThemFiveDays()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                followHarborLights("6;20;2016-12-26;false;7001120")
+                StartMain()
+                Main.bt_bottom_rssSeries.PerformClick()
+                WaitIdle()
+                Assert.Equal({"Harbor.Lights.S06E18.720p", "Harbor.Lights.S06E20.720p"}, listedTitles())
+                Assert.True(Main.pnl_rssSeries.Visible)
+
+                rssItemsList.Add(New rssItemSerie With {.elementToMatchValue = "Old.Item.S01E01", .dateReceived = Now.AddDays(-6).ToString})
+                writeRssItems(rssItemsList)
+                loadRssSerieItems()
+                Assert.Equal({"Harbor.Lights.S06E18.720p", "Harbor.Lights.S06E20.720p"}, listedTitles())
+                Assert.Equal(stubUrl & "files/Harbor.Lights.S06E20.720p.torrent", rssItemsList.First(Function(i) i.elementToMatchValue.Contains("E20")).element1_value)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SeenEpisodesAreLeftOutWhenMatchingEpisodes()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                followHarborLights("6;18;2016-12-12;false;7001118", "6;20;2016-12-26;true;7001120")
+                SetConfig(15, "true")
+                StartMain()
+                Main.bt_topMenu_rss.PerformClick()
+                WaitIdle()
+                Assert.Equal({"Harbor.Lights.S06E18.720p"}, listedTitles())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FeedEntryLeadsBackToItsSeries()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                followHarborLights("6;20;2016-12-26;false;7001120")
+                StartMain()
+                Assert.Equal("7001", getSerieID_byName("Harbor.Lights.S06E20.720p", "."c))
+                Assert.Null(getSerieID_byName("Northern.Trail.S02E05.720p", "."c))
+
+                Main.lb_rssSeries.Items.Add(Now.ToString & " > Harbor.Lights.S06E20.720p")
+                Main.lb_rssSeries.SelectedIndex = 0
+                Raise(Main.lb_rssSeries, "OnDoubleClick", EventArgs.Empty)
+                Assert.Equal("7001", selectedSerieId)
+                Assert.True(Program.frm_serieConfig.Visible)
+                Program.frm_serieConfig.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewsPageHoldsEachConfiguredElement()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                SetConfig(32, stubUrl & "feeds/news")
+                Main.bt_bottom_rssNews.PerformClick()
+                WaitIdle()
+                Assert.True(Program.frm_rssNews.Visible)
+                Program.frm_rssNews.Close()
+                Dim page = File.ReadAllText(Path.Combine(DataPath, "temp", "rssNews.html"))
+                For Each expected In {"title: Ten shows to watch this winter", "link: <a href=http://news.example/articles/2>", "description: Season seven is coming."}
+                    Assert.Contains(expected, page)
+                Next
+                Assert.Contains("width=""0""", page)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProgramNewsKeepsOnlyItsOwnItems()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                AnswerDialogs(DialogResult.OK)
+                Main.bt_bottom_soNews.PerformClick()
+                Assert.Equal({"Version 5.1 is out", "New theme pack"}, rssSONews.Select(Function(i) i.elementToMatchValue))
+                Assert.Equal("Version 5.1 is out" & vbNewLine & "New theme pack", Messages.Last)
+            End Sub)
+    End Sub
+End Class
