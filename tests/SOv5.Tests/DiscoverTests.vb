@@ -1,0 +1,82 @@
+Imports Newtonsoft.Json.Linq
+
+''' <summary>
+''' Discovering new shows against the stand-in's movie database.
+''' </summary>
+Public Class DiscoverTests
+    Private ReadOnly shows As List(Of JObject) = JObject.Parse(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "catalogue", "catalogue.json")))("shows").Cast(Of JObject).ToList
+
+    Private Function results() As String()
+        Return Main.flp_discoverMiddle.Controls.Cast(Of Control).Select(Function(p) CStr(p.Tag)).ToArray
+    End Function
+
+    Private Sub advancedSearch(rating As Integer, year As Object, ParamArray genres As String())
+        Main.bt_discoverAdvanced.PerformClick()
+        With Program.frm_discoverAdvanced
+            .cmb_voteAverage.SelectedItem = rating
+            .cmb_year.SelectedItem = year
+            .bt_uncheckAll.PerformClick()
+            For Each ckb As CheckBox In .flp_genres.Controls
+                ckb.Checked = genres.Contains(CStr(ckb.Tag))
+            Next
+            .bt_searchSeries.PerformClick()
+        End With
+        WaitIdle()
+    End Sub
+
+    <Fact>
+    Public Sub AdvancedSearchKeepsShowsMeetingRatingYearAndGenres()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                Main.bt_topMenu_discover.PerformClick()
+                Assert.True(Main.pnl_discoverMain.Visible)
+
+                ' As at start, with no panel drawn yet: none found says so.
+                discoverSeriesPanels.Clear()
+                Main.flp_discoverMiddle.Controls.Clear()
+                AnswerDialogs(DialogResult.OK)
+                advancedSearch(9, 2015, "99", "10765")
+                Assert.Contains(readLineTextFile(langPath, 122), Messages)
+
+                advancedSearch(7, 2015, "18")
+                Dim expected = shows.Where(Function(s) CDbl(s("vote_average")) >= 7 And CInt(Left(s("first_air_date"), 4)) >= 2015 And s("genre_ids").Any(Function(g) CInt(g) = 18))
+                Assert.NotEmpty(expected)
+                Assert.Equal(expected.Select(Function(s) CStr(s("id"))).OrderBy(Function(x) x), results().OrderBy(Function(x) x))
+
+                advancedSearch(0, "All")
+                Assert.True(shows.Count > 20)
+                Assert.Equal(20, results().Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AiringTodayReturnsEveryPage()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                Main.bt_topMenu_discover.PerformClick()
+                Main.bt_airingToday.PerformClick()
+                WaitIdle()
+                Dim expected = shows.Where(Function(s) CStr(s("airs")) = "Daily" Or CStr(s("airs")) = Now.DayOfWeek.ToString).Count
+                Assert.True(expected > 20)
+                Assert.Equal(expected, results().Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TrailersListOnlyYouTubeTrailers()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                AnswerDialogs(DialogResult.OK)
+                lb_trailer_Click(New Label With {.Tag = "100"}, EventArgs.Empty)
+                Assert.Equal({"Glass Harbor Trailer", "Glass Harbor Season 2 Trailer"}, Program.frm_trailers.lb_trailers.Items.Cast(Of String))
+                Program.frm_trailers.Close()
+
+                lb_trailer_Click(New Label With {.Tag = "101"}, EventArgs.Empty)
+                Assert.Equal({readLineTextFile(langPath, 112)}, Messages)
+                Assert.Equal({"Drama", "Comedy", "Crime", "Sci-Fi & Fantasy", "Documentary"}, getTvGenres().Select(Function(g) g.name))
+            End Sub)
+    End Sub
+End Class
