@@ -13,7 +13,7 @@ Public Class formOptions
         Dim stringPath As Byte = (Application.StartupPath + "\data\themes\").ToString().Length()
         Dim h As System.IO.FileInfo
         For Each dir As String In System.IO.Directory.GetDirectories(Application.StartupPath + "\data\themes\")
-            cb_theme.Items.Add(dir.Substring(stringPath))
+            cb_theme.Items.Add(IO.Path.GetFileName(dir))
         Next
         ' A stored theme with no matching folder leaves the selection empty.
         cb_theme.SelectedItem = readLineTextFile(fileConfig, 7)
@@ -24,7 +24,7 @@ Public Class formOptions
         Dim di As New IO.DirectoryInfo(Application.StartupPath + "\data\lang\")
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.txt")
         For Each h In aryFi
-            cb_language.Items.Add(h.ToString().Replace(".txt", ""))
+            cb_language.Items.Add(h.Name.Replace(".txt", ""))
         Next
         ' A stored language with no matching .txt file leaves the selection empty.
         cb_language.SelectedItem = readLineTextFile(fileConfig, 1)
