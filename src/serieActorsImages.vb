@@ -8,10 +8,6 @@ Public Class serieActorsImages
         flp_serieDetailsBanners.Controls.Clear()
         flp_serieDetailsSeasons.Controls.Clear()
         Dim serie As Serie = getSerie(serieId)
-        ' Both lists are asked for before any picture starts loading: a picture's load completes on
-        ' this thread, so it can't free its connection while a request here waits for one.
-        Dim banners As List(Of String) = getImagesFromJson(serieId, "series")
-        Dim seasons As List(Of String) = getImagesFromJson(serieId, "season")
 
         For Each actor As classActors In serie.actors
             Dim pnl_actor As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .Width = 110, .Height = 210}
@@ -19,19 +15,34 @@ Public Class serieActorsImages
             pnl_actor.Controls.Add(New Label With {.Text = actor.name & vbNewLine & actor.role, .Width = 100, .Height = 50, .ForeColor = theme_middleView_bt_textColor})
             flp_serieDetailsActorsMain.Controls.Add(pnl_actor)
         Next
-        For Each image As String In banners
+        For Each image As String In getImagesFromJson(serieId, "series")
             flp_serieDetailsBanners.Controls.Add(newPicture(image, 379, 70))
         Next
-        For Each image As String In seasons
+        For Each image As String In getImagesFromJson(serieId, "season")
             flp_serieDetailsSeasons.Controls.Add(newPicture(image, 100, 147))
         Next
 
         rtb_serieCommentss.Text = readLineTextFile(langPath, 101) & ": " & serie.comments
     End Sub
 
+    ''' <summary>
+    ''' A picture of the image at url (kept in Tag), or of emptyBanner.jpg when line 47 is off. It is
+    ''' downloaded here rather than through ImageLocation, whose loads finish on this thread.
+    ''' </summary>
     Private Function newPicture(url As String, width As Integer, height As Integer) As PictureBox
-        Return New PictureBox With {.Width = width, .Height = height, .SizeMode = PictureBoxSizeMode.Zoom,
-            .ImageLocation = If(readLineTextFile(fileConfig, 47).ToLower = "true", url, IO.Path.Combine(Application.StartupPath, "data", "imgs", "emptyBanner.jpg"))}
+        Dim picture As New PictureBox With {.Width = width, .Height = height, .SizeMode = PictureBoxSizeMode.Zoom, .Tag = url}
+        Try
+            If readLineTextFile(fileConfig, 47).ToLower = "true" Then
+                Using client As New Net.WebClient
+                    picture.Image = New Bitmap(Image.FromStream(New IO.MemoryStream(client.DownloadData(url))))
+                End Using
+            Else
+                picture.Image = New Bitmap(Image.FromFile(IO.Path.Combine(Application.StartupPath, "data", "imgs", "emptyBanner.jpg")))
+            End If
+        Catch ex As Exception
+            showError("in loadSeriePics: " & url, ex)
+        End Try
+        Return picture
     End Function
 
     ''' <summary>

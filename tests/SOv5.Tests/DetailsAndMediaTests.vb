@@ -22,12 +22,11 @@ Public Class DetailsAndMediaTests
                     Assert.True(.Visible)
                     Assert.Single(.flp_serieDetailsActorsMain.Controls)
                     Assert.Equal({stubUrl & "banners/_cache/graphical/7001-g.jpg", stubUrl & "banners/_cache/graphical/7001-g2.jpg"},
-                                 .flp_serieDetailsBanners.Controls.OfType(Of PictureBox).Select(Function(p) p.ImageLocation))
+                                 .flp_serieDetailsBanners.Controls.OfType(Of PictureBox).Select(Function(p) p.Tag))
                     Assert.Equal(3, .flp_serieDetailsSeasons.Controls.Count)
                     Assert.Equal("Comments: rewatch in winter", .rtb_serieCommentss.Text)
 
-                    Dim pictures = allControls(Main.tbl_serieActorsImages).OfType(Of PictureBox).ToList
-                    WaitFor(Function() pictures.All(Function(p) p.Image IsNot Nothing AndAlso p.Image IsNot p.InitialImage))
+                    Assert.All(allControls(Main.tbl_serieActorsImages).OfType(Of PictureBox), Sub(p) Assert.NotNull(p.Image))
                     .loadSeriePics("9999")
                     Assert.Empty(.flp_serieDetailsBanners.Controls)
                     Assert.Empty(.flp_serieDetailsSeasons.Controls)
