@@ -92,7 +92,7 @@ Module Stub
                     Dim page As Integer = If(query("page"), "1")
                     Dim last As Integer = Math.Max(1, Math.Ceiling(all.Count / 100))
                     Dim data As New JArray(all.Skip((page - 1) * 100).Take(100).Select(Function(ep) New JObject(ep.Properties.Where(Function(p) Not {"directors", "writers", "guestStars", "filename", "imdbId", "siteRating", "siteRatingCount"}.Contains(p.Name)))))
-                    reply(context, 200, New JObject From {{"links", New JObject From {{"first", 1}, {"last", last}}}, {"data", data}})
+                    reply(context, 200, New JObject From {{"links", New JObject From {{"last", last}}}, {"data", data}})
                 ElseIf parts(2) = "actors" Then
                     reply(context, 200, New JObject From {{"data", serie("actors")}})
                 ElseIf parts(2) = "images" Then
@@ -104,7 +104,7 @@ Module Stub
                 If ep Is Nothing Then
                     reply(context, 404, New JObject From {{"Error", "ID: " & parts(1) & " not found"}})
                 Else
-                    reply(context, 200, New JObject From {{"data", ep}})
+                    reply(context, 200, New JObject From {{"data", New JObject(ep.Properties.Where(Function(p) {"directors", "writers", "guestStars", "filename", "imdbId", "overview", "siteRating", "siteRatingCount"}.Contains(p.Name)))}})
                 End If
             Case Else
                 reply(context, 404, New JObject From {{"Error", "Not found"}})
@@ -171,7 +171,7 @@ Module Stub
             If Not shows.Any(Function(s) CStr(s("id")) = id) Then
                 reply(context, 404, New JObject From {{"status_message", "The resource you requested could not be found."}})
             Else
-                reply(context, 200, New JObject From {{"id", CInt(id)}, {"results", If(catalogue("videos")(id), New JArray())}})
+                reply(context, 200, New JObject From {{"results", If(catalogue("videos")(id), New JArray())}})
             End If
             Return
         Else
@@ -180,8 +180,8 @@ Module Stub
         End If
         Dim list = shows.ToList
         Dim page As Integer = If(query("page"), "1")
-        reply(context, 200, New JObject From {{"page", page}, {"total_results", list.Count}, {"total_pages", CInt(Math.Ceiling(list.Count / 20))},
-                                              {"results", New JArray(list.Skip((page - 1) * 20).Take(20))}})
+        reply(context, 200, New JObject From {{"total_pages", CInt(Math.Ceiling(list.Count / 20))},
+                                              {"results", New JArray(list.Skip((page - 1) * 20).Select(Function(x) New JObject(x.Properties.Where(Function(p) {"id", "name", "vote_average", "poster_path", "overview"}.Contains(p.Name)))).Take(20))}})
     End Sub
 #End Region
 
