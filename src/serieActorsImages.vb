@@ -8,31 +8,32 @@ Public Class serieActorsImages
         flp_serieDetailsBanners.Controls.Clear()
         flp_serieDetailsSeasons.Controls.Clear()
         Dim serie As Serie = getSerie(serieId)
+        Dim online As Boolean = readLineTextFile(fileConfig, 47).ToLower = "true"
 
         For Each actor As classActors In serie.actors
             Dim pnl_actor As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .Width = 110, .Height = 210}
-            pnl_actor.Controls.Add(newPicture(readLineTextFile(fileConfig, 67) & actor.image, 100, 140))
+            pnl_actor.Controls.Add(newPicture(readLineTextFile(fileConfig, 67) & actor.image, online, 100, 140))
             pnl_actor.Controls.Add(New Label With {.Text = actor.name & vbNewLine & actor.role, .Width = 100, .Height = 50, .ForeColor = theme_middleView_bt_textColor})
             flp_serieDetailsActorsMain.Controls.Add(pnl_actor)
         Next
         For Each image As String In getImagesFromJson(serieId, "series")
-            flp_serieDetailsBanners.Controls.Add(newPicture(image, 379, 70))
+            flp_serieDetailsBanners.Controls.Add(newPicture(image, online, 379, 70))
         Next
         For Each image As String In getImagesFromJson(serieId, "season")
-            flp_serieDetailsSeasons.Controls.Add(newPicture(image, 100, 147))
+            flp_serieDetailsSeasons.Controls.Add(newPicture(image, online, 100, 147))
         Next
 
         rtb_serieCommentss.Text = readLineTextFile(langPath, 101) & ": " & serie.comments
     End Sub
 
     ''' <summary>
-    ''' A picture of the image at url (kept in Tag), or of emptyBanner.jpg when line 47 is off. It is
+    ''' A picture of the image at url (kept in Tag), or of emptyBanner.jpg when not online. It is
     ''' downloaded here rather than through ImageLocation, whose loads finish on this thread.
     ''' </summary>
-    Private Function newPicture(url As String, width As Integer, height As Integer) As PictureBox
+    Private Function newPicture(url As String, online As Boolean, width As Integer, height As Integer) As PictureBox
         Dim picture As New PictureBox With {.Width = width, .Height = height, .SizeMode = PictureBoxSizeMode.Zoom, .Tag = url}
         Try
-            If readLineTextFile(fileConfig, 47).ToLower = "true" Then
+            If online Then
                 Using client As New Net.WebClient
                     picture.Image = New Bitmap(Image.FromStream(New IO.MemoryStream(client.DownloadData(url))))
                 End Using
