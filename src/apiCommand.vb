@@ -285,7 +285,7 @@ Module apiCommand
                 Else
                     data = data.Replace("[", "").Replace("]", "")
                     data = data.Replace("""", "")
-                    data = data.Replace(" ", "").Replace(vbCrLf, "").Trim
+                    data = String.Join(",", data.Split(","c).Select(Function(n) n.Trim))
                     .directors = data
                 End If
 
@@ -302,7 +302,7 @@ Module apiCommand
                 Else
                     data = data.Replace("[", "").Replace("]", "")
                     data = data.Replace("""", "")
-                    data = data.Replace(" ", "").Replace(vbCrLf, "").Trim
+                    data = String.Join(",", data.Split(","c).Select(Function(n) n.Trim))
                     .guestStars = data
                 End If
 
@@ -340,7 +340,7 @@ Module apiCommand
                 Else
                     data = data.Replace("[", "").Replace("]", "")
                     data = data.Replace("""", "")
-                    data = data.Replace(" ", "").Replace(vbCrLf, "").Trim
+                    data = String.Join(",", data.Split(","c).Select(Function(n) n.Trim))
                     .writers = data
                 End If
 
@@ -422,7 +422,7 @@ Module apiCommand
                 Else
                     data = data.Replace("[", "").Replace("]", "")
                     data = data.Replace("""", "")
-                    data = data.Replace(" ", "").Replace(vbCrLf, "").Trim
+                    data = String.Join(",", data.Split(","c).Select(Function(n) n.Trim))
                     .genre = data
                 End If
 

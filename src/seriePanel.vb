@@ -3,7 +3,7 @@ Public Class seriePanel
     Implements IComparable
 
 #Region "Variables"
-    Private Property cms_serieContext As New ContextMenuStrip
+    Private Property cms_serieContext As ContextMenuStrip
 #End Region
 
     Private Sub seriePanel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -38,6 +38,8 @@ Public Class seriePanel
                     sender.Tag = s.id
                 End If
                 If sender.Name = "lbl__bt_serieConfig" Then
+                    ' Made on the UI thread at first use: panels are built by the series list worker.
+                    If IsNothing(cms_serieContext) Then cms_serieContext = New ContextMenuStrip
                     With cms_serieContext.Items
                         ' The single shared menu is emptied and rebuilt on each open, so it always
                         ' shows the currently selected series.

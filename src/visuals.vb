@@ -1304,6 +1304,13 @@ Module visuals
 
         Next
 
+        ' The list holds a whole panel beside a vertical scrollbar (panels scale with the font); the
+        ' column is widened first, as the table keeps the list inside it.
+        If tempSeriesPanels.Count > 0 Then
+            Dim listWidth = tempSeriesPanels(0).Width + tempSeriesPanels(0).Margin.Horizontal + SystemInformation.VerticalScrollBarWidth
+            frm_main.tbl_main_middleView.ColumnStyles.Item(0).Width = listWidth + frm_main.flp_leftSide.Margin.Horizontal
+            frm_main.flp_leftSide.Width = listWidth
+        End If
         ' The left column widens by 20 px when the list shows a vertical scrollbar, otherwise by 3
         ' px, so the scrollbar does not cover the panels.
         If frm_main.flp_leftSide.VerticalScroll.Visible Then

@@ -1,13 +1,13 @@
 ' Stand-in for the online services the program calls, which can't be reached here: the TV
 ' database API and its image host, the movie database API and its poster host, and the feeds
 ' (the program's news feed, a series feed and a news feed). It answers from catalogue\catalogue.json
-' and serves the images under catalogue\images. Usage: mono SOv5.Stubs.exe <port>
+' and serves the images under catalogue\images. Usage: mono SOv5.Stubs.exe <port> [<pid>]: given the
+' id of the process that started it, it ends when that process ends.
 Imports System.Net
 Imports Newtonsoft.Json.Linq
 
 Module Stub
     Private catalogue As JObject
-    Private ReadOnly tokens As New HashSet(Of String)
     Private dataPath As String
     Private baseUrl As String
 
@@ -15,6 +15,16 @@ Module Stub
         dataPath = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "catalogue")
         catalogue = JObject.Parse(IO.File.ReadAllText(IO.Path.Combine(dataPath, "catalogue.json")))
         baseUrl = "http://127.0.0.1:" & args(0) & "/"
+        If args.Length > 1 Then
+            ' Mono can't wait for a process it didn't start, so the owner is looked for each second.
+            Dim watcher As New Threading.Thread(Sub()
+                                                    Do While Diagnostics.Process.GetProcesses().Any(Function(p) p.Id = CInt(args(1)))
+                                                        Threading.Thread.Sleep(1000)
+                                                    Loop
+                                                    Environment.Exit(0)
+                                                End Sub) With {.IsBackground = True}
+            watcher.Start()
+        End If
         Dim listener As New HttpListener()
         listener.Prefixes.Add(baseUrl)
         listener.Start()
@@ -34,6 +44,15 @@ Module Stub
         Dim query = context.Request.QueryString
         If path.StartsWith("/tvdb/") Then
             tvdb(context, path.Substring(6).Split("/"c), query)
+        ElseIf path.StartsWith("/banners/episodes/") Then
+            ' Episode pictures: the same blank placeholder for each one the episodes name.
+            If catalogue("tvdb").SelectMany(Function(s) episodes(s)).Any(Function(ep) "/banners/" & CStr(ep("filename")) = path) Then
+                sendFile(context, "episode.jpg")
+            Else
+                reply(context, 404, New JObject From {{"Error", "Not found"}})
+            End If
+        ElseIf path.StartsWith("/files/") Then
+            releaseFile(context, path.Substring(7))
         ElseIf path.StartsWith("/banners/") Then
             sendFile(context, path.Substring(9).Replace("_cache/", ""))
         ElseIf path.StartsWith("/t/p/w154/") Then
@@ -63,7 +82,7 @@ Module Stub
             Return
         End If
         Dim auth As String = If(context.Request.Headers("Authorization"), "")
-        If Not auth.StartsWith("Bearer ") OrElse Not tokens.Contains(auth.Substring(7)) Then
+        If Not auth.StartsWith("Bearer ") OrElse Not validToken(auth.Substring(7)) Then
             reply(context, 401, New JObject From {{"Error", "Not Authorized"}})
             Return
         End If
@@ -111,16 +130,31 @@ Module Stub
         End Select
     End Sub
 
+    ''' <summary>
+    ''' A token is its issue time and a signature of it, as the service's signed tokens are, so it
+    ''' holds for a day, across restarts of the stand-in too.
+    ''' </summary>
     Private Function newToken() As String
-        Dim token = Guid.NewGuid().ToString("N")
-        tokens.Add(token)
-        Return token
+        Dim issued = Date.UtcNow.Ticks.ToString
+        Return issued & "." & sign(issued)
+    End Function
+
+    Private Function validToken(token As String) As Boolean
+        Dim parts = token.Split("."c)
+        Return parts.Length = 2 AndAlso sign(parts(0)) = parts(1) AndAlso Date.UtcNow.Ticks - CLng(parts(0)) < TimeSpan.TicksPerDay
+    End Function
+
+    Private Function sign(issued As String) As String
+        Using hmac As New System.Security.Cryptography.HMACSHA256(Text.Encoding.UTF8.GetBytes("SOv5 stand-in"))
+            Return Convert.ToBase64String(hmac.ComputeHash(Text.Encoding.UTF8.GetBytes(issued)))
+        End Using
     End Function
 
     ''' <summary>
     ''' A series' episodes from its seasons list (count per season, index 0 the specials): one a week
     ''' from its first air date, regular episodes first and the specials after them, as they were
-    ''' added later.
+    ''' added later. Ids are made of the series, season and number, so none changes when episodes
+    ''' are added to the catalogue.
     ''' </summary>
     Private Function episodes(serie As JToken) As List(Of JObject)
         Dim result As New List(Of JObject)
@@ -132,7 +166,7 @@ Module Stub
             For number = 1 To seasons(season)
                 Dim index = result.Count
                 If season > 0 Then absolute += 1
-                Dim id As Integer = CInt(serie("id")) * 1000 + index + 1
+                Dim id As Integer = CInt(serie("id")) * 100000 + season * 1000 + number
                 result.Add(New JObject From {
                     {"id", id}, {"airedSeason", season}, {"airedEpisodeNumber", number},
                     {"absoluteNumber", If(season > 0, CType(absolute, JToken), JValue.CreateNull())},
@@ -198,15 +232,31 @@ Module Stub
             Case "news"
                 items = catalogue("news").Select(Function(i) <item><title><%= CStr(i("title")) %></title><link><%= CStr(i("link")) %></link><description><%= CStr(i("description")) %></description></item>)
             Case "series"
-                items = catalogue("tvdb").SelectMany(Function(s) episodes(s).Where(Function(e) CInt(e("airedSeason")) > 0).Reverse.Take(3).Select(
-                    Function(e) CStr(s("seriesName")).Replace(" ", ".") & ".S" & CInt(e("airedSeason")).ToString("00") & "E" & CInt(e("airedEpisodeNumber")).ToString("00") & ".720p")).
-                    Select(Function(t) <item><title><%= t %></title><link><%= baseUrl & "files/" & t & ".torrent" %></link></item>)
+                items = releases().Select(Function(t) <item><title><%= t %></title><link><%= baseUrl & "files/" & t & ".torrent" %></link></item>)
             Case Else
                 reply(context, 404, New JObject From {{"Error", "Not found"}})
                 Return
         End Select
         Dim rss = <rss version="2.0"><channel><title>Stand-in <%= name %> feed</title><%= items %></channel></rss>
         send(context, 200, "application/rss+xml", Text.Encoding.UTF8.GetBytes(rss.ToString()))
+    End Sub
+
+    Private Function releases() As IEnumerable(Of String)
+        Return catalogue("tvdb").SelectMany(Function(s) episodes(s).Where(Function(e) CInt(e("airedSeason")) > 0).Reverse.Take(3).Select(
+            Function(e) CStr(s("seriesName")).Replace(" ", ".") & ".S" & CInt(e("airedSeason")).ToString("00") & "E" & CInt(e("airedEpisodeNumber")).ToString("00") & ".720p"))
+    End Function
+
+    ''' <summary>
+    ''' The file a series feed item links to: a torrent (bencoded metadata) naming its release.
+    ''' </summary>
+    Private Sub releaseFile(context As HttpListenerContext, file As String)
+        Dim name = IO.Path.GetFileNameWithoutExtension(file)
+        If Not file.EndsWith(".torrent") OrElse Not releases().Contains(name) Then
+            reply(context, 404, New JObject From {{"Error", "Not found"}})
+        Else
+            Dim torrent = "d4:infod6:lengthi0e4:name" & name.Length & ":" & name & "12:piece lengthi262144e6:pieces0:ee"
+            send(context, 200, "application/x-bittorrent", Text.Encoding.ASCII.GetBytes(torrent))
+        End If
     End Sub
 
     Private Sub sendFile(context As HttpListenerContext, relative As String)

@@ -5,7 +5,7 @@ Public Class DetailsAndMediaTests
     <Fact>
     Public Sub DetailsViewShowsActorsBannersSeasonImagesAndComments()
         Run(Sub()
-                WriteSerie("7001", "Harbor Lights", "1;1;2015-01-05;false;7001001")
+                WriteSerie("7001", "Harbor Lights", "1;1;2015-01-05;false;700101001")
                 Dim xml = ReadSerie("7001")
                 xml.Element("Series").Element("comments").Value = "rewatch in winter"
                 xml.Save(Path.Combine(DataPath, "series", "7001", "7001.xml"))

@@ -65,6 +65,25 @@ Public Class DiscoverTests
     End Sub
 
     <Fact>
+    Public Sub AddShowFindsTheShowInTheTvDatabaseAndAddsIt()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                Main.bt_topMenu_discover.PerformClick()
+                Main.bt_airingToday.PerformClick()
+                WaitIdle()
+                Dim panel = Main.flp_discoverMiddle.Controls.Cast(Of Control).First(Function(p) p.Controls("lb_serieName").Text = "Northern Trail")
+                Click(panel.Controls("lb_addShow"))
+                With Program.form_addSeries
+                    .lb_seriesName.SelectedItem = "Northern Trail"
+                    .bt_addExit.PerformClick()
+                End With
+                WaitIdle()
+                Assert.Equal({"Northern Trail"}, seriesList.Select(Function(s) s.seriesName))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrailersListOnlyYouTubeTrailers()
         Run(Sub()
                 StartMain()

@@ -200,9 +200,8 @@ Public Module Harness
             listener.Start()
             Dim port = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
             listener.Stop()
-            stubProcess = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SOv5.Stubs.exe") & """ " & port) With {.UseShellExecute = False})
+            stubProcess = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SOv5.Stubs.exe") & """ " & port & " " & Process.GetCurrentProcess().Id) With {.UseShellExecute = False})
             stubUrl = "http://127.0.0.1:" & port & "/"
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() stubProcess.Kill()
             Dim limit = Now.AddSeconds(30)
             Do
                 Try

@@ -35,7 +35,10 @@ Public Class SeriesDatabaseTests
                 Dim order = episodes.Select(Function(e) CInt(e.Element("airedSeason").Value) * 1000 + CInt(e.Element("airedEpisodeNumber").Value)).ToList
                 Assert.Equal(order.OrderBy(Function(x) x), order)
                 Assert.Equal("0", episodes(0).Element("airedSeason").Value)
-                Assert.Equal("tt15001001", episodes(2).Element("imdbId").Value)
+                Assert.Equal("tt708101001", episodes(2).Element("imdbId").Value)
+                ' Names from the database's arrays keep their spaces.
+                Assert.Equal({"Dana Morrow", "Wes Hale,Wren Ota", "Gus Perrin,Lea Mott"}, {"directors", "writers", "guestStars"}.Select(Function(n) episodes(2).Element(n).Value))
+                Assert.Equal("Drama,Crime", ReadSerie("7001").Element("Series").Element("genre").Value)
                 Assert.Equal({"false", "false", "true", "Harbor;Lights", ""}, File.ReadAllLines(Path.Combine(DataPath, "series", "7001", "7001.cfg")))
                 Assert.Contains(seriesList, Function(s) s.id = "7001")
             End Sub)
@@ -44,7 +47,7 @@ Public Class SeriesDatabaseTests
     <Fact>
     Public Sub AddingAStoredSeriesAgainSaysItExists()
         Run(Sub()
-                WriteSerie("7001", "Harbor Lights", "1;1;2015-01-05;true;7001001")
+                WriteSerie("7001", "Harbor Lights", "1;1;2015-01-05;true;700101001")
                 StartMain()
                 UseStub()
                 AnswerDialogs(DialogResult.OK)
@@ -70,11 +73,11 @@ Public Class SeriesDatabaseTests
     <Fact>
     Public Sub UpdateKeepsWatchedStateAndCommentsAndAddsNewEpisodes()
         Run(Sub()
-                ' Stored before the server's last update: S6E20 (7001120) and the special S0E2 (7001122) are missing.
-                WriteSerie("7001", "Harbor Lights", "0;1;2015-03-16;true;7001121", "1;1;2015-01-05;true;7001001", "1;2;2015-01-12;false;7001002")
+                ' Stored before the server's last update: S6E20 (700106020) and the special S0E2 (700100002) are missing.
+                WriteSerie("7001", "Harbor Lights", "0;1;2015-03-16;true;700100001", "1;1;2015-01-05;true;700101001", "1;2;2015-01-12;false;700101002")
                 Dim stored = ReadSerie("7001")
                 stored.Element("Series").Element("lastUpdated").Value = "1"
-                stored.Elements("Episode").First(Function(e) e.Element("id").Value = "7001001").Add(<comments>seen twice</comments>)
+                stored.Elements("Episode").First(Function(e) e.Element("id").Value = "700101001").Add(<comments>seen twice</comments>)
                 stored.Save(Path.Combine(DataPath, "series", "7001", "7001.xml"))
                 StartMain()
                 UseStub()
@@ -83,11 +86,11 @@ Public Class SeriesDatabaseTests
 
                 Dim episodes = ReadSerie("7001").Elements("Episode").ToDictionary(Function(e) e.Element("id").Value)
                 Assert.Equal(122, episodes.Count)
-                Assert.Equal("true", episodes("7001001").Element("viewed").Value)
-                Assert.Equal("seen twice", episodes("7001001").Element("comments").Value)
-                Assert.Equal("false", episodes("7001002").Element("viewed").Value)
-                Assert.Equal("false", episodes("7001120").Element("viewed").Value)
-                Assert.Equal("true", episodes("7001122").Element("viewed").Value)
+                Assert.Equal("true", episodes("700101001").Element("viewed").Value)
+                Assert.Equal("seen twice", episodes("700101001").Element("comments").Value)
+                Assert.Equal("false", episodes("700101002").Element("viewed").Value)
+                Assert.Equal("false", episodes("700106020").Element("viewed").Value)
+                Assert.Equal("true", episodes("700100002").Element("viewed").Value)
                 Assert.Equal("1700000000", ReadSerie("7001").Element("Series").Element("lastUpdated").Value)
             End Sub)
     End Sub

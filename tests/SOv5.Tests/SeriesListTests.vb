@@ -44,6 +44,8 @@ Public Class SeriesListTests
                 Main.bt_allSeries.PerformClick()
                 WaitIdle()
                 Assert.Equal({"Alpha", "Beta", "Gamma"}, listed())
+                ' The list holds whole panels.
+                Assert.False(Main.flp_leftSide.HorizontalScroll.Visible)
                 drawSeriesList(1, False, "GAM", False)
                 WaitIdle()
                 Assert.Equal({"Gamma"}, listed())
