@@ -231,15 +231,16 @@ Module api_theMovieDb
         ' InvalidOperationException.
         bWorker_drawDiscoverSeries.WorkerReportsProgress = True
 
-        ' When nothing is found, the previous panels are neither disposed nor cleared.
+        ' The previous panels go in every case, so a search that finds nothing leaves no stale
+        ' result. Old panels are disposed before the list is cleared, so their controls are
+        ' released.
+        For Each dp As Panel In discoverSeriesPanels
+            dp.Dispose()
+        Next
+
+        discoverSeriesPanels.Clear()
+
         If temp_series.Count > 0 Then
-            ' Old panels are disposed before the list is cleared, so their controls are released.
-            For Each dp As Panel In discoverSeriesPanels
-                dp.Dispose()
-            Next
-
-            discoverSeriesPanels.Clear()
-
             For Each serie As Serie In temp_series
                 ' Panels are only built here. RunWorkerCompleted adds them to the form, so they
                 ' must not be added to any form from DoWork.

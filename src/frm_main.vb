@@ -176,12 +176,13 @@ Public Class frm_main
     End Sub
 
     ''' <summary>
-    ''' Entries read "date &gt; title"; the title leads back to the series by its RSS keywords.
+    ''' Entries read "date &gt; title"; the title leads back to the series by its RSS keywords,
+    ''' each tested on its own as the feed check does.
     ''' </summary>
     Private Sub lb_rssSeries_DoubleClick(sender As Object, e As EventArgs) Handles lb_rssSeries.DoubleClick
         If IsNothing(lb_rssSeries.SelectedItem) Then Return
         Dim item As String = lb_rssSeries.SelectedItem.ToString
-        Dim serieId As String = getSerieID_byName(item.Substring(item.IndexOf(" > ") + 3), readLineTextFile(fileConfig, 16))
+        Dim serieId As String = getSerieID_byName(item.Substring(item.IndexOf(" > ") + 3), ";"c)
         If IsNothing(serieId) Then
             showError("999", readLineTextFile(langPath, 147))
         Else
@@ -196,6 +197,9 @@ Public Class frm_main
     End Sub
 
     Private Sub bt_topMenu_openRSSNews_Click(sender As Object, e As EventArgs) Handles bt_topMenu_openRSSNews.Click
+        ' The page of the last news check, when there is one.
+        Dim page As String = Application.StartupPath + "\data\temp\rssNews.html"
+        If IO.File.Exists(page) Then frm_rssNews.wb_rssNews.Url = New Uri(page)
         frm_rssNews.Show()
     End Sub
 
@@ -203,8 +207,18 @@ Public Class frm_main
         checkRSSnews()
     End Sub
 
+    ''' <summary>
+    ''' Shows the program's news titles as the SO News button does, each title once a run and no
+    ''' box when there is nothing new.
+    ''' </summary>
+    Private ReadOnly shownSONews As New List(Of String)
     Private Sub tmr_rssGetSO_Tick(sender As Object, e As EventArgs) Handles tmr_rssGetSO.Tick
         checkSORSSFeedNews()
+        Dim titles = rssSONews.Select(Function(x) x.elementToMatchValue).Except(shownSONews).ToList
+        If titles.Count > 0 Then
+            shownSONews.AddRange(titles)
+            MsgBox(String.Join(vbNewLine, titles))
+        End If
     End Sub
 
     Private Sub bt_bottom_soNews_Click(sender As Object, e As EventArgs) Handles bt_bottom_soNews.Click

@@ -468,6 +468,9 @@ Module rss
             showError("In load html/browser rss news", ex.Message)
         End Try
 
+        ' Like the series feed's notification, the news window shows when the setting asks for it.
+        If getRssNewsConfig().showRssNotification Then frm_rssNews.Show()
+
         frm_main.showLoadingScreen(False, False, "right")
 
     End Sub

@@ -32,17 +32,16 @@ Public Class DiscoverTests
                 Main.bt_topMenu_discover.PerformClick()
                 Assert.True(Main.pnl_discoverMain.Visible)
 
-                ' As at start, with no panel drawn yet: none found says so.
-                discoverSeriesPanels.Clear()
-                Main.flp_discoverMiddle.Controls.Clear()
-                AnswerDialogs(DialogResult.OK)
-                advancedSearch(9, 2015, "99", "10765")
-                Assert.Contains(readLineTextFile(langPath, 122), Messages)
-
                 advancedSearch(7, 2015, "18")
                 Dim expected = shows.Where(Function(s) CDbl(s("vote_average")) >= 7 And CInt(Left(s("first_air_date"), 4)) >= 2015 And s("genre_ids").Any(Function(g) CInt(g) = 18))
                 Assert.NotEmpty(expected)
                 Assert.Equal(expected.Select(Function(s) CStr(s("id"))).OrderBy(Function(x) x), results().OrderBy(Function(x) x))
+
+                ' None found says so, and the last result goes.
+                AnswerDialogs(DialogResult.OK)
+                advancedSearch(9, 2015, "99", "10765")
+                Assert.Contains(readLineTextFile(langPath, 122), Messages)
+                Assert.Empty(results())
 
                 advancedSearch(0, "All")
                 Assert.True(shows.Count > 20)

@@ -154,6 +154,10 @@ Public Module Harness
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub
 
+    Public Sub Tick(timer As Windows.Forms.Timer)
+        GetType(Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(timer, {EventArgs.Empty})
+    End Sub
+
     Public Sub Raise(control As Control, method As String, args As EventArgs)
         control.GetType.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(control, {args})
         Application.DoEvents()

@@ -66,6 +66,8 @@ Public Class RssTests
                 Assert.Equal("7001", getSerieID_byName("Harbor.Lights.S06E20.720p", "."c))
                 Assert.Null(getSerieID_byName("Northern.Trail.S02E05.720p", "."c))
 
+                ' Keywords as Options' Auto Fill leaves them, each matched on its own.
+                File.WriteAllLines(Path.Combine(DataPath, "series", "7001", "7001.cfg"), {"true", "true", "false", "Harbor;Lights;720p", ""})
                 Main.lb_rssSeries.Items.Add(Now.ToString & " > Harbor.Lights.S06E20.720p")
                 Main.lb_rssSeries.SelectedIndex = 0
                 Raise(Main.lb_rssSeries, "OnDoubleClick", EventArgs.Empty)
@@ -81,8 +83,10 @@ Public Class RssTests
                 StartMain()
                 UseStub()
                 SetConfig(32, stubUrl & "feeds/news")
-                Main.bt_bottom_rssNews.PerformClick()
+                SetConfig(34, "true")
+                Tick(Main.tmr_rssGetFeedNews)
                 WaitIdle()
+                ' With its notification on, the check shows the news window.
                 Assert.True(Program.frm_rssNews.Visible)
                 Program.frm_rssNews.Close()
                 Dim page = File.ReadAllText(Path.Combine(DataPath, "temp", "rssNews.html"))
@@ -90,6 +94,21 @@ Public Class RssTests
                     Assert.Contains(expected, page)
                 Next
                 Assert.Contains("width=""0""", page)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProgramNewsCheckShowsEachTitleOnce()
+        Run(Sub()
+                StartMain()
+                UseStub()
+                AnswerDialogs(DialogResult.OK)
+                Tick(Main.tmr_rssGetSO)
+                Tick(Main.tmr_rssGetSO)
+                Assert.Equal({"Version 5.1 is out" & vbNewLine & "New theme pack"}, Messages)
+                SetConfig(70, stubUrl & "feeds/news")
+                Tick(Main.tmr_rssGetSO)
+                Assert.Single(Messages)
             End Sub)
     End Sub
 
