@@ -50,7 +50,7 @@ Public Class DiscoverTests
     End Sub
 
     <Fact>
-    Public Sub AiringTodayReturnsEveryPage()
+    Public Sub AiringTodayReturnsEveryPageAndAddShowAddsAResult()
         Run(Sub()
                 StartMain()
                 UseStub()
@@ -60,17 +60,8 @@ Public Class DiscoverTests
                 Dim expected = shows.Where(Function(s) CStr(s("airs")) = "Daily" Or CStr(s("airs")) = Now.DayOfWeek.ToString).Count
                 Assert.True(expected > 20)
                 Assert.Equal(expected, results().Length)
-            End Sub)
-    End Sub
 
-    <Fact>
-    Public Sub AddShowFindsTheShowInTheTvDatabaseAndAddsIt()
-        Run(Sub()
-                StartMain()
-                UseStub()
-                Main.bt_topMenu_discover.PerformClick()
-                Main.bt_airingToday.PerformClick()
-                WaitIdle()
+                ' Add show looks the show up in the TV database, and the add dialog adds it.
                 Dim panel = Main.flp_discoverMiddle.Controls.Cast(Of Control).First(Function(p) p.Controls("lb_serieName").Text = "Northern Trail")
                 Click(panel.Controls("lb_addShow"))
                 With Program.form_addSeries
