@@ -76,6 +76,13 @@ Module api_theMovieDb
         ' A call made while a search is still running does not start a new one, but the fields
         ' above have already been reset.
         If bWorker_drawDiscoverSeries.IsBusy = False Then
+            ' The previous panels go in every case, so a search that finds nothing leaves no stale
+            ' result. Old panels are disposed before the list is cleared, so their controls are
+            ' released. This runs on the UI thread, since disposing removes them from the form.
+            For Each dp As Panel In discoverSeriesPanels
+                dp.Dispose()
+            Next
+            discoverSeriesPanels.Clear()
             frm_main.showLoadingScreen(True, False, "right")
             bWorker_drawDiscoverSeries.RunWorkerAsync()
         End If
@@ -231,15 +238,7 @@ Module api_theMovieDb
         ' InvalidOperationException.
         bWorker_drawDiscoverSeries.WorkerReportsProgress = True
 
-        ' The previous panels go in every case, so a search that finds nothing leaves no stale
-        ' result. Old panels are disposed before the list is cleared, so their controls are
-        ' released.
-        For Each dp As Panel In discoverSeriesPanels
-            dp.Dispose()
-        Next
-
-        discoverSeriesPanels.Clear()
-
+        ' The previous panels were disposed and cleared on the UI thread before the worker started.
         If temp_series.Count > 0 Then
             For Each serie As Serie In temp_series
                 ' Panels are only built here. RunWorkerCompleted adds them to the form, so they

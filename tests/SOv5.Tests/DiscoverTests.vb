@@ -37,9 +37,12 @@ Public Class DiscoverTests
                 Assert.NotEmpty(expected)
                 Assert.Equal(expected.Select(Function(s) CStr(s("id"))).OrderBy(Function(x) x), results().OrderBy(Function(x) x))
 
-                ' None found says so, and the last result goes.
+                ' None found says so, and the last result goes, disposed on the UI thread.
+                Dim disposedOn As Threading.Thread = Nothing
+                AddHandler Main.flp_discoverMiddle.Controls(0).Disposed, Sub() disposedOn = Threading.Thread.CurrentThread
                 AnswerDialogs(DialogResult.OK)
                 advancedSearch(9, 2015, "99", "10765")
+                Assert.Same(Threading.Thread.CurrentThread, disposedOn)
                 Assert.Contains(readLineTextFile(langPath, 122), Messages)
                 Assert.Empty(results())
 
