@@ -1,4 +1,4 @@
-<Serializable()>
+﻿<Serializable()>
 Public Class Episode
     Implements IComparable
 
@@ -27,11 +27,11 @@ Public Class Episode
     Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
         Dim result As Integer
         Dim o As Episode = CType(obj, Episode)
-        ' Numbers are stored as text and parsed on every comparison, so an empty or non-numeric
-        ' value throws during a sort.
-        If CInt(airedEpisodeNumber) < CInt(o.airedEpisodeNumber) Then
+        ' Numbers are stored as text and parsed on every comparison. An empty or non-numeric
+        ' value counts as 0, so it sorts first.
+        If Val(airedEpisodeNumber) < Val(o.airedEpisodeNumber) Then
             result = -1
-        ElseIf CInt(airedEpisodeNumber) = CInt(o.airedEpisodeNumber) Then
+        ElseIf Val(airedEpisodeNumber) = Val(o.airedEpisodeNumber) Then
             result = 0
         Else
             result = 1

@@ -453,6 +453,7 @@ Module apiCommand
             client.Headers("content-type") = "application/json"
             client.Headers("Authorization") = ("Bearer " + apiToken)
             reply = client.DownloadData(apiUrl)
+            client.Dispose()
 
             Dim jActorsList As JObject = JObject.Parse(System.Text.Encoding.UTF8.GetString(reply))
 
@@ -539,6 +540,7 @@ Module apiCommand
         ' A second request while an update is running or being cancelled does not start another
         ' run.
         If Not frm_main.updating And Not bWorker_updateDatabase.CancellationPending And Not bWorker_updateDatabase.IsBusy Then
+            frm_main.prg_wait.Value = 0
             bWorker_updateDatabase.RunWorkerAsync()
         End If
     End Sub
@@ -546,8 +548,6 @@ Module apiCommand
     Public WithEvents bWorker_updateDatabase As New BackgroundWorker
 
     Private Sub bWorker_updateDatabaseDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bWorker_updateDatabase.DoWork
-
-        frm_main.prg_wait.Value = 0
 
         bWorker_updateDatabase.WorkerReportsProgress = True
 
@@ -581,9 +581,11 @@ Module apiCommand
 
                     'Getting updated actors
                     Dim updatedActors As List(Of classActors) = getActorsFromJson(u.id)
-                    ' A failed actor fetch keeps whatever actors the fresh Serie already holds.
+                    ' A failed actor fetch keeps the stored actors.
                     If Not IsNothing(updatedActors) Then
                         newSerie.actors = updatedActors
+                    Else
+                        newSerie.actors = u.actors
                     End If
 
                     'Merging genre
@@ -775,6 +777,7 @@ Module apiCommand
             form_addSeries.Close()
 
             frm_main.showLoadingScreen(True, True, "left")
+            frm_main.prg_wait.Value = 0
 
             bWorker_addSerie.RunWorkerAsync()
 
@@ -788,17 +791,18 @@ Module apiCommand
     ''' </summary>
     Private Sub bWorker_addSerieDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles bWorker_addSerie.DoWork
 
-        frm_main.prg_wait.Value = 0
-
         bWorker_addSerie.WorkerReportsProgress = True
 
         Dim iProgress As Integer = 0
         'Getting serie episodes
-        Dim episodes As List(Of Episode) = getEpisodeListFromJson(tempAddSerie.id)
-        Dim actors As List(Of classActors) = getActorsFromJson(tempAddSerie.id)
+        Dim episodes As List(Of Episode) = Nothing
+        If Not IsNothing(tempAddSerie) Then
+            episodes = getEpisodeListFromJson(tempAddSerie.id)
+            Dim actors As List(Of classActors) = getActorsFromJson(tempAddSerie.id)
 
-        tempAddSerie.episodes = episodes
-        tempAddSerie.actors = actors
+            tempAddSerie.episodes = episodes
+            tempAddSerie.actors = actors
+        End If
 
         ' If the series or its episodes could not be fetched, a message is shown and nothing is
         ' saved.
@@ -822,7 +826,8 @@ Module apiCommand
                 bWorker_addSerie.ReportProgress((iProgress * 100) / tempAddSerie.episodes.Count)
 
                 'If is special, add viewed automacly
-                Dim newEp As Episode = mergeExtraEpisodeFromJson(ep)
+                ' A failed detail request gives Nothing, and the episode is kept as listed.
+                Dim newEp As Episode = If(mergeExtraEpisodeFromJson(ep), ep)
                 ' Specials default to watched so they do not count as unseen.
                 If newEp.airedSeason = "0" Then
                     newEp.viewed = "true"
@@ -882,35 +887,38 @@ Module apiCommand
     Private Sub bWorker_addSerieWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bWorker_addSerie.RunWorkerCompleted
         'Add config
 
-        Dim pathToSave As String = Application.StartupPath + "\data\series\" + tempAddSerie.id + "\"
+        ' With no series fetched there is nothing to configure.
+        If Not IsNothing(tempAddSerie) Then
+            Dim pathToSave As String = Application.StartupPath + "\data\series\" + tempAddSerie.id + "\"
 
 
-        Try
+            Try
 
-            Dim serieConfg As New System.IO.StreamWriter(pathToSave + tempAddSerie.id + ".cfg", False)
+                Dim serieConfg As New System.IO.StreamWriter(pathToSave + tempAddSerie.id + ".cfg", False)
 
-            If fileCommand.readLineTextFile(visuals.fileConfig, 27).ToLower = "true" Then
-                ' The three yes/no answers are saved as "true" or "false". The first input
-                ' suggests the series name with spaces replaced by ';'.
-                serieConfg.WriteLine(IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 50) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
-                                    IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 51) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
-                                    IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 124) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
-                                    InputBox(fileCommand.readLineTextFile(visuals.langPath, 53) + "?", , tempAddSerie.seriesName.Replace(" ", ";")) + vbNewLine +
-                                    InputBox(fileCommand.readLineTextFile(visuals.langPath, 54) + "?"))
-            Else
-                ' The defaults are false, false, true, the name with ';' in place of spaces, and
-                ' an empty fifth line.
-                serieConfg.WriteLine("false" + vbNewLine +
-                                    "false" + vbNewLine +
-                                    "true" + vbNewLine +
-                                    tempAddSerie.seriesName.Replace(" ", ";") + vbNewLine + "")
-            End If
+                If fileCommand.readLineTextFile(visuals.fileConfig, 27).ToLower = "true" Then
+                    ' The three yes/no answers are saved as "true" or "false". The first input
+                    ' suggests the series name with spaces replaced by ';'.
+                    serieConfg.WriteLine(IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 50) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
+                                        IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 51) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
+                                        IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 124) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
+                                        InputBox(fileCommand.readLineTextFile(visuals.langPath, 53) + "?", , tempAddSerie.seriesName.Replace(" ", ";")) + vbNewLine +
+                                        InputBox(fileCommand.readLineTextFile(visuals.langPath, 54) + "?"))
+                Else
+                    ' The defaults are false, false, true, the name with ';' in place of spaces, and
+                    ' an empty fifth line.
+                    serieConfg.WriteLine("false" + vbNewLine +
+                                        "false" + vbNewLine +
+                                        "true" + vbNewLine +
+                                        tempAddSerie.seriesName.Replace(" ", ";") + vbNewLine + "")
+                End If
 
-            serieConfg.Close()
+                serieConfg.Close()
 
-        Catch ex As Exception
-            visuals.showError("add serie create serieConfg", ex)
-        End Try
+            Catch ex As Exception
+                visuals.showError("add serie create serieConfg", ex)
+            End Try
+        End If
 
         frm_main.showLoadingScreen(False, False, "left")
         visuals.drawSeriesList(visuals.sortType, visuals.seeArchived, visuals.sortText, True)

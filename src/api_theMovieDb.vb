@@ -23,6 +23,8 @@ Module api_theMovieDb
     ''' other than the three listed leaves mainURLquery empty.
     ''' </summary>
     Friend Sub discoverTv(queryType As String)
+        ' The running search reads the fields below, so a call made meanwhile changes nothing.
+        If bWorker_drawDiscoverSeries.IsBusy Then Exit Sub
         mainURLquery = ""
         advancedSearch_rating = ""
         advancedSearch_airdate = ""
@@ -73,8 +75,7 @@ Module api_theMovieDb
             mainURLquery = readLineTextFile(fileConfig, 68) & "discover/tv?api_key=" & api_theMovieDb_key & "&language=en-US&sort_by=popularity.desc&timezone=America%2FNew_York&vote_average.gte=" & advancedSearch_rating & "&first_air_date.gte=" & advancedSearch_airdate & "&with_genres=" & advancedSearch_genres & "&include_null_first_air_dates=false&page="
         End If
 
-        ' A call made while a search is still running does not start a new one, but the fields
-        ' above have already been reset.
+        ' A call made while a search is still running does not start a new one.
         If bWorker_drawDiscoverSeries.IsBusy = False Then
             ' The previous panels go in every case, so a search that finds nothing leaves no stale
             ' result. Old panels are disposed before the list is cleared, so their controls are
@@ -84,6 +85,7 @@ Module api_theMovieDb
             Next
             discoverSeriesPanels.Clear()
             frm_main.showLoadingScreen(True, False, "right")
+            frm_main.prg_waitRight.Value = 0
             bWorker_drawDiscoverSeries.RunWorkerAsync()
         End If
     End Sub
@@ -120,6 +122,7 @@ Module api_theMovieDb
 
             wc.Dispose()
         Catch ex As Exception
+            wc.Dispose()
             temp_listOfGenres = Nothing
             showError("In getTvGenres", ex)
         End Try
@@ -206,6 +209,7 @@ Module api_theMovieDb
                         error_exit = True
                     End If
                 Catch ex As Exception
+                    wc.Dispose()
                     temp_series = Nothing
                     ' The key is masked before the URL is shown in the error.
                     showError("In discoverSeries - URL:" & mainURLquery.Replace(api_theMovieDb_key, "***"), ex)
@@ -220,7 +224,7 @@ Module api_theMovieDb
 
         'fix the  problem of advanced search results being more than 20
         ' this will limit the search result to 20 results
-        If advancedSearch_limitResult = True And temp_series.Count > 20 Then
+        If Not IsNothing(temp_series) AndAlso advancedSearch_limitResult = True AndAlso temp_series.Count > 20 Then
             ' Walks backwards from the last index down to 20, so the lower indexes stay stable and
             ' items 0 to 19 are kept. For example, 45 results lose 25 and keep 20.
             For i = temp_series.Count - 1 To 20 Step -1
@@ -230,7 +234,6 @@ Module api_theMovieDb
 
 
         ' add the seried to the main variable and start the form
-        frm_main.prg_wait.Value = 0
 
         ' create the controls from thegiven data found
         Dim counter2 As Integer = 0
@@ -239,7 +242,8 @@ Module api_theMovieDb
         bWorker_drawDiscoverSeries.WorkerReportsProgress = True
 
         ' The previous panels were disposed and cleared on the UI thread before the worker started.
-        If temp_series.Count > 0 Then
+        ' A failed page leaves temp_series as Nothing, and no panel is built.
+        If Not IsNothing(temp_series) AndAlso temp_series.Count > 0 Then
             For Each serie As Serie In temp_series
                 ' Panels are only built here. RunWorkerCompleted adds them to the form, so they
                 ' must not be added to any form from DoWork.
@@ -309,8 +313,9 @@ Module api_theMovieDb
                     Try
                         ' If the star icon is missing, the PictureBox stays empty and the error is
                         ' ignored.
+                        ' The image is copied, as one read from a stream needs it open.
                         Dim FileStream As New IO.FileStream(themeImages & "13.png", IO.FileMode.Open, IO.FileAccess.Read)
-                        .Image = Image.FromStream(FileStream)
+                        .Image = New Bitmap(Image.FromStream(FileStream))
                         FileStream.Close()
                     Catch ex As Exception
 
@@ -465,6 +470,7 @@ Module api_theMovieDb
 
             wc.Dispose()
         Catch ex As Exception
+            wc.Dispose()
             tempTrailers = Nothing
             showError("Error In temp trailers", ex)
 

@@ -146,7 +146,7 @@ Module fileCommand
     ''' keywords, 5 excluded keywords. The defaults set below hold when the file is missing.
     ''' </summary>
     Public Function getSerieConfig(serieId As String) As serieConfig
-        If serieId <> "" Or Not IsNothing(serieId) Then
+        If serieId <> "" AndAlso Not IsNothing(getSerie(serieId)) Then
             Dim _tempSerieItem As Serie = getSerie(serieId)
             Dim _tempSerieConfig As New serieConfig
             With _tempSerieConfig
@@ -189,12 +189,13 @@ Module fileCommand
                 End If
                 If createConfig Then
                     Try
-                        Dim writer As New IO.StreamWriter(serieCfgPath & _tempSerieItem.id.ToString & ".cfg", False)
-                        ' A new file holds "false", "false", "true", then the name of
-                        ' apiCommand.tempAddSerie with spaces turned into ";" (e.g. "My Show"
-                        ' gives "My;Show"), then an empty fifth line.
-                        writer.WriteLine("false" & vbNewLine & "false" & vbNewLine & "true" & vbNewLine & apiCommand.tempAddSerie.seriesName.Replace(" ", ";") & vbNewLine & "")
-                        writer.Close()
+                        Using writer As New IO.StreamWriter(serieCfgPath & _tempSerieItem.id.ToString & ".cfg", False)
+                            ' A new file holds "false", "false", "true", then the name of this
+                            ' series with spaces turned into ";" (e.g. "My Show" gives "My;Show"),
+                            ' then an empty fifth line. The returned keywords are the same name.
+                            .RssKeywords = _tempSerieItem.seriesName.Replace(" ", ";")
+                            writer.WriteLine("false" & vbNewLine & "false" & vbNewLine & "true" & vbNewLine & .RssKeywords & vbNewLine & "")
+                        End Using
                         .serieConfigFile = serieCfgPath & _tempSerieItem.id & ".cfg"
                         .serieId = _tempSerieItem.id
                     Catch ex As Exception
@@ -328,12 +329,13 @@ Module fileCommand
         fsystem_redrawFlag = redrawTree
 
         If Not bWorker_buildFileSystem.IsBusy Then
+            frm_main.prg_waitRight.Value = 0
             bWorker_buildFileSystem.RunWorkerAsync()
         Else
             ' While a scan is running it is asked to cancel, and once the wait ends this sub runs
             ' again with the same flag.
             bWorker_buildFileSystem.CancelAsync()
-            Do While bWorker_buildFileSystem.CancellationPending
+            Do While bWorker_buildFileSystem.IsBusy
                 Application.DoEvents()
             Loop
             buildFileSystem(fsystem_redrawFlag)
@@ -347,7 +349,6 @@ Module fileCommand
         bWorker_buildFileSystem.WorkerSupportsCancellation = True
         Try
 
-            frm_main.prg_wait.Value = 0
             Dim progressPercent As Integer = 0
 
             Dim directory_files As String = readLineTextFile(fileConfig, 64)
@@ -390,11 +391,10 @@ Module fileCommand
 
                         If verifyIdentifier(filesFS.filePath, serieName, "") Then
                             ' Season and episode are padded to two digits and joined, e.g. season
-                            ' 3, episode 12 gives "S03E12". CByte accepts only 0 to 255, and a
-                            ' value outside that range or a non-numeric one throws into the outer
-                            ' Catch, which ends the whole scan.
-                            Dim tempSeason As String = IIf(CByte(_episode.airedSeason) >= 10, "S" & _episode.airedSeason, "S0" & _episode.airedSeason)
-                            Dim tempEpisode As String = IIf(CByte(_episode.airedEpisodeNumber) >= 10, "E" & _episode.airedEpisodeNumber, "E0" & _episode.airedEpisodeNumber)
+                            ' 3, episode 12 gives "S03E12". An empty or non-numeric value counts
+                            ' as below 10 and gets the "0".
+                            Dim tempSeason As String = IIf(Val(_episode.airedSeason) >= 10, "S" & _episode.airedSeason, "S0" & _episode.airedSeason)
+                            Dim tempEpisode As String = IIf(Val(_episode.airedEpisodeNumber) >= 10, "E" & _episode.airedEpisodeNumber, "E0" & _episode.airedEpisodeNumber)
                             Dim filePossibleString As String = tempSeason & tempEpisode
                             ' The tag is searched case-insensitively anywhere in the full path,
                             ' folder names included.

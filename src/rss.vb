@@ -35,6 +35,15 @@ Module rss
 
     End Function
 
+    ''' <summary>
+    ''' The run commands open only links from the feed: a value that is not an absolute link, or
+    ''' that names a local file or program, throws, and the caller shows the error.
+    ''' </summary>
+    Function webLink(value As String) As String
+        If New Uri(value).IsFile Then Throw New ArgumentException("Not a web link: " + value)
+        Return value
+    End Function
+
     Friend Sub checkRSSFeed()
 
         While visuals.bWorker_drawSeriesList.IsBusy = True
@@ -46,6 +55,7 @@ Module rss
         End While
 
         frm_main.showLoadingScreen(True, True, "right")
+        frm_main.prg_waitRight.Value = 0
         bworker_checkRSSseries.RunWorkerAsync()
 
     End Sub
@@ -56,7 +66,6 @@ Module rss
         rssSeries_redrawFlag = False
         rssSeries_notifyFlag = False
 
-        frm_main.prg_waitRight.Value = 0
         bworker_checkRSSseries.WorkerReportsProgress = True
         bworker_checkRSSseries.WorkerSupportsCancellation = True
 
@@ -191,7 +200,7 @@ Module rss
                                     If serieConfig.overrideSaveAndRun = False Then
 
                                         If readLineTextFile(fileConfig, 18).ToLower = "true" Then
-                                            Try : Process.Start(newXMLrssItem.element1_value) : Catch ex As Exception : showError("in element1 run", ex) : End Try
+                                            Try : Process.Start(webLink(newXMLrssItem.element1_value)) : Catch ex As Exception : showError("in element1 run", ex) : End Try
                                         End If
                                         If readLineTextFile(fileConfig, 19).ToLower = "true" Then
                                             Try
@@ -212,7 +221,7 @@ Module rss
                                         End If
 
                                         If readLineTextFile(fileConfig, 21).ToLower = "true" Then
-                                            Try : Process.Start(newXMLrssItem.element2_value) : Catch ex As Exception : showError("in element2 run", ex) : End Try
+                                            Try : Process.Start(webLink(newXMLrssItem.element2_value)) : Catch ex As Exception : showError("in element2 run", ex) : End Try
                                         End If
                                         If readLineTextFile(fileConfig, 22).ToLower = "true" Then
                                             Try
@@ -233,7 +242,7 @@ Module rss
                                         End If
 
                                         If readLineTextFile(fileConfig, 50).ToLower = "true" Then
-                                            Try : Process.Start(newXMLrssItem.attribute1_Value) : Catch ex As Exception : showError("in att1 run", ex) : End Try
+                                            Try : Process.Start(webLink(newXMLrssItem.attribute1_Value)) : Catch ex As Exception : showError("in att1 run", ex) : End Try
                                         End If
                                         If readLineTextFile(fileConfig, 51).ToLower = "true" Then
                                             Try
@@ -254,7 +263,7 @@ Module rss
                                         End If
 
                                         If readLineTextFile(fileConfig, 53).ToLower = "true" Then
-                                            Try : Process.Start(newXMLrssItem.attribute2_Value) : Catch ex As Exception : showError("in att2 run", ex) : End Try
+                                            Try : Process.Start(webLink(newXMLrssItem.attribute2_Value)) : Catch ex As Exception : showError("in att2 run", ex) : End Try
                                         End If
                                         If readLineTextFile(fileConfig, 54).ToLower = "true" Then
                                             Try
@@ -442,10 +451,11 @@ Module rss
                     item.elementValue = hideImage
                 End If
 
+                ' Feed text is encoded, so its markup shows as text and never runs in the page.
                 If item.elementId = "link" Then
-                    htmlString.Append("<p>" + item.elementId + ": <a href=" + item.elementValue + ">" + item.elementValue + "</a></p>")
+                    htmlString.Append("<p>" + item.elementId + ": <a href=""" + WebUtility.HtmlEncode(item.elementValue) + """>" + WebUtility.HtmlEncode(item.elementValue) + "</a></p>")
                 Else
-                    htmlString.Append("<p>" + item.elementId + ": " + item.elementValue + "</p>")
+                    htmlString.Append("<p>" + item.elementId + ": " + WebUtility.HtmlEncode(item.elementValue) + "</p>")
                 End If
 
             Next
@@ -658,6 +668,7 @@ Module rss
                 Next
                 reader.Close()
             Catch ex As Exception
+                reader.Close()
                 showError("inLoadRssSeries", ex)
             End Try
 

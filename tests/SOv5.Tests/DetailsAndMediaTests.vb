@@ -71,6 +71,19 @@ Public Class DetailsAndMediaTests
     End Sub
 
     <Fact>
+    Public Sub ScanMatchesEpisodeNumbersAbove255()
+        Run(Sub()
+                WriteSerie("802", "Long Show", "1;300;2010-01-01;false")
+                SetConfig(64, mediaFolder("Long.Show.S01E300.mkv"))
+                SetConfig(61, "mkv")
+                StartMain()
+                buildFileSystem(True)
+                WaitIdle()
+                Assert.Equal({"8021300"}, fileSystem_MatchedFiles.Select(Function(f) f.matched_episodeID))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EpisodeMatchFailsUnlessAStoredEpisodeIsUnseen()
         Run(Sub()
                 WriteSerie("801", "Show Name", "1;1;2010-01-01;true", "1;2;2010-01-08;false")

@@ -74,6 +74,12 @@ Public Class RssTests
                 Assert.Equal("7001", selectedSerieId)
                 Assert.True(Program.frm_serieConfig.Visible)
                 Program.frm_serieConfig.Close()
+
+                ' A series without a .cfg gets one with its own name as keywords; an unknown id gets none.
+                File.Delete(Path.Combine(DataPath, "series", "7003", "7003.cfg"))
+                Assert.Null(getSerieID_byName("Northern.Trail.S02E05.720p", "."c))
+                Assert.Equal("Harbor;Cats", File.ReadAllLines(Path.Combine(DataPath, "series", "7003", "7003.cfg"))(3))
+                Assert.Null(getSerieConfig("9999"))
             End Sub)
     End Sub
 
@@ -90,10 +96,12 @@ Public Class RssTests
                 Assert.True(Program.frm_rssNews.Visible)
                 Program.frm_rssNews.Close()
                 Dim page = File.ReadAllText(Path.Combine(DataPath, "temp", "rssNews.html"))
-                For Each expected In {"title: Ten shows to watch this winter", "link: <a href=http://news.example/articles/2>", "description: Season seven is coming."}
+                For Each expected In {"title: Ten shows to watch this winter", "link: <a href=""http://news.example/articles/2"">", "description: Season seven is coming."}
                     Assert.Contains(expected, page)
                 Next
-                Assert.Contains("width=""0""", page)
+                ' The feed's markup is shown as text, with its tracking pixel's size set to 0.
+                Assert.Contains("&lt;img src=&quot;http://news.example/pixel.gif&quot; width=&quot;0&quot;", page)
+                Assert.DoesNotContain("<img", page)
             End Sub)
     End Sub
 

@@ -41,6 +41,11 @@ Public Class SeriesDatabaseTests
                 Assert.Equal("Drama,Crime", ReadSerie("7001").Element("Series").Element("genre").Value)
                 Assert.Equal({"false", "false", "true", "Harbor;Lights", ""}, File.ReadAllLines(Path.Combine(DataPath, "series", "7001", "7001.cfg")))
                 Assert.Contains(seriesList, Function(s) s.id = "7001")
+
+                ' An episode without a number sorts first instead of stopping the sort.
+                Dim unnumbered As New List(Of Episode) From {New Episode With {.airedEpisodeNumber = "2"}, New Episode With {.airedEpisodeNumber = ""}}
+                unnumbered.Sort()
+                Assert.Equal({"", "2"}, unnumbered.Select(Function(ep) ep.airedEpisodeNumber))
             End Sub)
     End Sub
 
