@@ -1,4 +1,4 @@
-﻿<Serializable()>
+<Serializable()>
 Public Class Episode
     Implements IComparable
 
