@@ -348,10 +348,11 @@
         Dim s As String = ""
         If Not IsNothing(seeEp) Then
             ' Season and episode numbers below 10 get a leading "0", so season "3" and episode "7"
-            ' show as "03" and "07". Both values must parse as numbers or CType throws. IIf
-            ' evaluates both branches, which here only costs extra reads of the language file.
+            ' show as "03" and "07". The season must parse as a number or CType throws, and an
+            ' empty episode number counts as 0. IIf evaluates both branches, which here only costs
+            ' extra reads of the language file.
             If CType(seeEp.airedSeason, Double) > 0 Then
-                s = fileCommand.readLineTextFile(visuals.langPath, 6) + ": " + IIf(CType(seeEp.airedSeason, Double) < 10, fileCommand.readLineTextFile(visuals.langPath, 98) & " 0", fileCommand.readLineTextFile(visuals.langPath, 98) & " ") + seeEp.airedSeason + "  " + IIf(CType(seeEp.airedEpisodeNumber, Double) < 10, fileCommand.readLineTextFile(visuals.langPath, 99) & " 0", fileCommand.readLineTextFile(visuals.langPath, 99) & " ") + seeEp.airedEpisodeNumber + " - " + seeEp.firstAired
+                s = fileCommand.readLineTextFile(visuals.langPath, 6) + ": " + IIf(CType(seeEp.airedSeason, Double) < 10, fileCommand.readLineTextFile(visuals.langPath, 98) & " 0", fileCommand.readLineTextFile(visuals.langPath, 98) & " ") + seeEp.airedSeason + "  " + IIf(Val(seeEp.airedEpisodeNumber) < 10, fileCommand.readLineTextFile(visuals.langPath, 99) & " 0", fileCommand.readLineTextFile(visuals.langPath, 99) & " ") + seeEp.airedEpisodeNumber + " - " + seeEp.firstAired
             End If
         Else
             s = fileCommand.readLineTextFile(visuals.langPath, 6) & ": " & fileCommand.readLineTextFile(visuals.langPath, 7)

@@ -28,6 +28,8 @@ Public Class episodeDetails
             Dim serie As Serie = fileCommand.getSerie(fileCommand.selectedSerieId)
             Dim currentEpisode As New Episode
             currentEpisode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
+            ' A selection that names no stored series or episode saves nothing.
+            If IsNothing(serie) Or IsNothing(currentEpisode) Then Exit Sub
 
             For Each Episode As Episode In serie.episodes
                 If currentEpisode.id = Episode.id Then
@@ -45,7 +47,7 @@ Public Class episodeDetails
         If Not fileCommand.selectedSerieId = "" And Not fileCommand.selectedEpisode = "" And Not fileCommand.selectedSeason = "" Then
             Dim Episode As New Episode
             Episode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
-            If Not IsNothing(Episode) And Not IsNothing(Episode.filename) Then
+            If Not IsNothing(Episode) AndAlso Not IsNothing(Episode.filename) Then
                 If Not Episode.filename = "" Then
                     Try
                         ' Unlike the IMDB link, a failure to start the browser here is ignored

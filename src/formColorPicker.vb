@@ -53,7 +53,7 @@ Public Class formColorPicker
 
         ' This runs the preview once so it shows the loaded theme as soon as the form opens,
         ' instead of the designer colors.
-        bt_testTheme.PerformClick()
+        bt_testTheme_Click(bt_testTheme, EventArgs.Empty)
     End Sub
 
     Private Sub bt_testTheme_Click(sender As Object, e As EventArgs) Handles bt_testTheme.Click
@@ -79,7 +79,7 @@ Public Class formColorPicker
             .BackColor = flp_topMenu_btBackcolor.BackColor
             .FlatAppearance.MouseOverBackColor = flp_topMenu_btHovercolor.BackColor
             .FlatAppearance.MouseDownBackColor = flp_topMenu_btPresscolor.BackColor
-            .FlatAppearance.BorderSize = IIf(ckb_topMenu_btBorders.CheckState = True, 1, 0)
+            .FlatAppearance.BorderSize = IIf(ckb_topMenu_btBorders.Checked = True, 1, 0)
         End With
 
         'set right menu bt
@@ -97,7 +97,7 @@ Public Class formColorPicker
             .BackColor = flp_topMenu_btBackcolor.BackColor
             .FlatAppearance.MouseOverBackColor = flp_topMenu_btHovercolor.BackColor
             .FlatAppearance.MouseDownBackColor = flp_topMenu_btPresscolor.BackColor
-            .FlatAppearance.BorderSize = IIf(ckb_topMenu_btBorders.CheckState = True, 1, 0)
+            .FlatAppearance.BorderSize = IIf(ckb_topMenu_btBorders.Checked = True, 1, 0)
         End With
 
         ' The serie filter bar has its own colors and border flag, independent of the top menu.
@@ -106,7 +106,7 @@ Public Class formColorPicker
         bt_serieFilter.BackColor = flp_serieFilter_bt_backColor.BackColor
         bt_serieFilter.FlatAppearance.MouseOverBackColor = flp_serieFilter_bt_onHover.BackColor
         bt_serieFilter.FlatAppearance.MouseDownBackColor = flp_serieFilter_bt_OnPress.BackColor
-        bt_serieFilter.FlatAppearance.BorderSize = IIf(ckb_serieFilter_bt_border.CheckState = True, 1, 0)
+        bt_serieFilter.FlatAppearance.BorderSize = IIf(ckb_serieFilter_bt_border.Checked = True, 1, 0)
 
         'set panel series background color
         flp_leftSide.BackColor = pnl_flp_leftSide.BackColor
@@ -139,7 +139,7 @@ Public Class formColorPicker
             .BackColor = flp_middleView_btBackcolor.BackColor
             .FlatAppearance.MouseOverBackColor = flp_middleView_btHovercolor.BackColor
             .FlatAppearance.MouseDownBackColor = flp_middleView_btPresscolor.BackColor
-            .FlatAppearance.BorderSize = IIf(ckb_middleView_btBorders.CheckState = True, 1, 0)
+            .FlatAppearance.BorderSize = IIf(ckb_middleView_btBorders.Checked = True, 1, 0)
         End With
 
         flp_test_bottom.BackColor = flp_bottomBar_backcolor.BackColor
@@ -152,7 +152,7 @@ Public Class formColorPicker
             .BackColor = flp_bottomBar_btBackcolor.BackColor
             .FlatAppearance.MouseOverBackColor = flp_bottomBar_btHovercolor.BackColor
             .FlatAppearance.MouseDownBackColor = flp_bottomBar_btPresscolor.BackColor
-            .FlatAppearance.BorderSize = IIf(ckb_bottomBar_btBorders.CheckState = True, 1, 0)
+            .FlatAppearance.BorderSize = IIf(ckb_bottomBar_btBorders.Checked = True, 1, 0)
         End With
 
     End Sub

@@ -360,6 +360,9 @@ Public Class formOptions
     End Sub
 
     Private Sub lbl_rssSaveSettings_Click_(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
+        ' A time that is not a positive whole number goes back to the saved one.
+        Dim minutes As Integer
+        If Not Integer.TryParse(tb_rssUpdateTime.Text, minutes) OrElse minutes < 1 Then tb_rssUpdateTime.Text = readLineTextFile(fileConfig, 30)
         writeLineTextFile(fileConfig, 28, tb_rssUrl.Text)
         writeLineTextFile(fileConfig, 29, tb_rssChannel.Text)
         writeLineTextFile(fileConfig, 30, tb_rssUpdateTime.Text)
@@ -494,6 +497,9 @@ Public Class formOptions
     End Sub
 
     Private Sub lbl_rssNewsSaveSetting_Click(sender As Object, e As EventArgs) Handles lbl_rssNewsSaveSetting.Click
+        ' A time that is not a positive whole number goes back to the saved one.
+        Dim minutes As Integer
+        If Not Integer.TryParse(tb_rssNewsUpdateTime.Text, minutes) OrElse minutes < 1 Then tb_rssNewsUpdateTime.Text = readLineTextFile(fileConfig, 33)
         writeLineTextFile(fileConfig, 32, tb_rssNewsUrl.Text)
         writeLineTextFile(fileConfig, 33, tb_rssNewsUpdateTime.Text)
         MsgBox(readLineTextFile(langPath, 67))
@@ -547,9 +553,9 @@ Public Class formOptions
         Else : writeLineTextFile(fileConfig, 61, tb_fSystemTypes.Text)
         End If
         Dim min As Integer
-        ' Values below 5 only show a warning and are still saved. Non-integer input is replaced by
-        ' "60" both on disk and in the box.
-        If Integer.TryParse(tb_fSystemMin.Text, min) Then
+        ' Values from 1 to 4 only show a warning and are still saved. Non-integer input, zero or a
+        ' negative value is replaced by "60" both on disk and in the box.
+        If Integer.TryParse(tb_fSystemMin.Text, min) AndAlso min > 0 Then
             If min < 5 Then
                 MsgBox(readLineTextFile(langPath, 97))
             End If
@@ -557,8 +563,8 @@ Public Class formOptions
         Else : writeLineTextFile(fileConfig, 25, "60")
             tb_fSystemMin.Text = "60"
         End If
-        ' The text is coerced to a number, e.g. "60" gives 3,600,000 ms. Zero or a negative value
-        ' would make the Interval setter throw. Interval is set even when monitoring is off.
+        ' The text is coerced to a number, e.g. "60" gives 3,600,000 ms. Interval is set even when
+        ' monitoring is off.
         frm_main.tmr_fSystemMonitor.Interval = tb_fSystemMin.Text * 60000
 
     End Sub

@@ -23,7 +23,8 @@ Public Class form_addSeries
         ' FileMode.Open throws if the placeholder banner file is missing, so Load depends on
         ' data\imgs\emptyBanner.jpg existing.
         Dim s As New System.IO.FileStream(Application.StartupPath & "\data\imgs\emptyBanner.jpg", IO.FileMode.Open, IO.FileAccess.Read)
-        pb_banner.Image = Image.FromStream(s)
+        ' The image is copied, as one read from a stream needs it open.
+        pb_banner.Image = New Bitmap(Image.FromStream(s))
         s.Close()
 
         Text = readLineTextFile(langPath, 71)
@@ -71,7 +72,7 @@ Public Class form_addSeries
                     pb_banner.ImageLocation = readLineTextFile(fileConfig, 67) & ser.banner
                 Else
                     Dim s As New System.IO.FileStream(Application.StartupPath & "\data\imgs\emptyBanner.jpg", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                    pb_banner.Image = Image.FromStream(s)
+                    pb_banner.Image = New Bitmap(Image.FromStream(s))
                     s.Close()
                 End If
                 rtb_overview.Clear()
@@ -108,7 +109,7 @@ Public Class form_addSeries
             Next
             If check = True Then
                 showError("0", "Already Exists!")
-            Else
+            ElseIf serieId <> "" Then
 
                 addSerie(serieId)
 

@@ -143,8 +143,8 @@ Public Class seriePanel
     End Sub
 
     Private Sub tsm_serie_context_click(sender As Object, e As EventArgs)
-        ' Items with an empty Name or Tag do nothing, so every menu entry must set both.
-        If Not IsNothing(sender) And sender.tag <> "" And sender.name <> "" AndAlso TypeOf sender Is ToolStripMenuItem Then
+        ' Items with an empty Name do nothing. Each entry checks its own Tag below.
+        If Not IsNothing(sender) And sender.name <> "" AndAlso TypeOf sender Is ToolStripMenuItem Then
             Dim m = CType(sender, ToolStripMenuItem)
             ' Subtitle entries match no Case here and are handled by the prefix check below.
             Select Case m.Name

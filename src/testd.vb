@@ -27,6 +27,8 @@ Public Class testd
 	Private Sub bt_logOpenFile_Click(sender As Object, e As EventArgs) Handles bt_logOpenFile.Click
 		If ofd_logFile.ShowDialog = DialogResult.OK Then
 			logFilePath = ofd_logFile.FileName
+			tb_logFilePath.Text = logFilePath
+			logFileLoadRefresh()
 		End If
 	End Sub
 	Private Sub logFileLoadRefresh()

@@ -317,7 +317,7 @@ Module visuals
                     If TypeOf item Is Button Then
                         CType(item, Button).FlatAppearance.MouseOverBackColor = theme_middleView_bt_onHoverColor
                         CType(item, Button).FlatAppearance.MouseDownBackColor = theme_middleView_bt_onPressColor
-                        CType(item, Button).FlatAppearance.BorderSize = IIf(theme_bottomBar_bt_border, 1, 0)
+                        CType(item, Button).FlatAppearance.BorderSize = IIf(theme_middleView_bt_border, 1, 0)
                     End If
                 Next
                 .bt_episodeImdb.Text = "IMDB"
@@ -477,6 +477,11 @@ Module visuals
                 sPanel.Dispose()
             Next
 
+            ' The loading state is set here on the UI thread, before the worker reads the series.
+            frm_main.seriesLoading = True
+            frm_main.showLoadingScreen(True, True, "left")
+            frm_main.lbl_wait.Text = readLineTextFile(langPath, 16) & ": 0%"
+            frm_main.prg_wait.Value = 0
         End If
         'Start BackgroundWorker
         If bWorker_drawSeriesList.IsBusy <> True Then
@@ -498,12 +503,8 @@ Module visuals
 
             'Reading teh series path to get the series only (remove all the oter unusefull data)
             With frm_main
-                .seriesLoading = True
-                .showLoadingScreen(True, True, "left")
 
                 Dim totalSeries = Directory.GetDirectories(Application.StartupPath & "\data\series\").Count
-                .lbl_wait.Text = readLineTextFile(langPath, 16) & ": 0%"
-                .prg_wait.Value = 0
 
 
                 seriesList.Clear()
@@ -1085,12 +1086,14 @@ Module visuals
                             ' series is left out of the list.
                             seriesList.Add(obj_serie)
                         Catch ExLoadTempSerieByPath As Exception
+                            reader.Close()
                             ' Error code "0" makes showError also show a message box. The id and
                             ' name are whatever had been read before the failure and may be empty.
                             showError("0", "Failed to load serie: " & obj_serie.id & " - " & obj_serie.seriesName & "! Please go into the SO\data\series\ and delete the serie folder!")
                         End Try
                     End If
 
+                    actualValue += 1
                     bWorker_drawSeriesList.ReportProgress((100 * actualValue) / totalSeries)
                 Next
                 ' Sort without a comparer relies on Serie's own comparison to order the list.
@@ -1135,7 +1138,7 @@ Module visuals
 
                             .lbl_serieEpToSee.Text = readLineTextFile(langPath, 6) & ": " &
                             IIf(ep.airedSeason < 10, readLineTextFile(langPath, 98) & " 0", readLineTextFile(langPath, 98) & " ") & ep.airedSeason & "  " &
-                            IIf(ep.airedEpisodeNumber < 10, readLineTextFile(langPath, 99) & " 0", readLineTextFile(langPath, 99) & " ") & ep.airedEpisodeNumber & " - " & ep.firstAired
+                            IIf(Val(ep.airedEpisodeNumber) < 10, readLineTextFile(langPath, 99) & " 0", readLineTextFile(langPath, 99) & " ") & ep.airedEpisodeNumber & " - " & ep.firstAired
                         End If
                     Else
                         .lbl_serieEpToSee.Text = readLineTextFile(langPath, 6) & ": " & readLineTextFile(langPath, 7)
@@ -1338,7 +1341,6 @@ Module visuals
             Handles bWorker_drawEpisodesList.DoWork
         ' Do some time-consuming work on this thread.
 
-        frm_main.prg_wait.Value = 0
         tempEpisodesPanels.Clear()
         bWorker_drawEpisodesList.WorkerReportsProgress = True
 
@@ -1590,6 +1592,7 @@ Module visuals
             ' If the episode worker is still busy, this click redraws the season header but not
             ' the rows.
             If Not bWorker_drawEpisodesList.IsBusy = True Then
+                frm_main.prg_wait.Value = 0
                 bWorker_drawEpisodesList.RunWorkerAsync()
             End If
 
@@ -1613,7 +1616,7 @@ Module visuals
         Next
         writeSerieToXml(serie)
         'Update The Label from the SeriePanel
-        tempSeriesPanels.Find(Function(x) x.Tag.ToString.Contains(serie.id)).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
+        tempSeriesPanels.Find(Function(x) x.Tag.ToString = serie.id).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
 
 
         'Restart the List
@@ -1705,13 +1708,12 @@ Module visuals
             ep.viewed = "true"
             ' The flags are rebuilt from scratch, not just flipped. Unmarking S2E5 leaves S1 and
             ' S2E1-4 seen, and S2E5 onwards plus every later season unseen. Season 0 stays seen
-            ' because 0 is never greater than a real season. And does not short-circuit, so CInt
-            ' runs on every episode's number, and every episode needs numeric airedSeason and
-            ' airedEpisodeNumber.
-            If ep.airedSeason = seasonNumber And CInt(ep.airedEpisodeNumber) >= CInt(epNumber) Then
+            ' because 0 is never greater than a real season. And does not short-circuit, so Val
+            ' runs on every episode's number, and an empty or non-numeric number counts as 0.
+            If ep.airedSeason = seasonNumber And Val(ep.airedEpisodeNumber) >= Val(epNumber) Then
                 ep.viewed = "false"
             End If
-            If CInt(ep.airedSeason) > CInt(seasonNumber) Then
+            If Val(ep.airedSeason) > Val(seasonNumber) Then
                 ep.viewed = "false"
             End If
 
@@ -1720,12 +1722,13 @@ Module visuals
         writeSerieToXml(getSerie(serieId))
 
 
-        tempSeriesPanels.Find(Function(x) x.Tag.ToString.Contains(serie.id)).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
+        tempSeriesPanels.Find(Function(x) x.Tag.ToString = serie.id).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
 
 
         frm_main.flp_leftSide.Controls.Clear()
         drawSeasonPanel(getSerie(selectedSerieId))
         If Not bWorker_drawEpisodesList.IsBusy = True Then
+            frm_main.prg_wait.Value = 0
             bWorker_drawEpisodesList.RunWorkerAsync()
         End If
     End Sub
@@ -1769,7 +1772,7 @@ Module visuals
             writeSerieToXml(serie)
 
             'Update The Label from the SeriePanel
-            tempSeriesPanels.Find(Function(x) x.Tag.ToString.Contains(serie.id)).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
+            tempSeriesPanels.Find(Function(x) x.Tag.ToString = serie.id).lbl_serieEpToSee.Text = serie.toSeeFullLabel()
 
             ' Type 0 redraws the season's episode rows; type 1 refilters the series list. Any
             ' other value saves without redrawing.
@@ -1778,6 +1781,7 @@ Module visuals
                 drawSeasonPanel(getSerie(selectedSerieId))
 
                 If Not bWorker_drawEpisodesList.IsBusy = True Then
+                    frm_main.prg_wait.Value = 0
                     bWorker_drawEpisodesList.RunWorkerAsync()
                 End If
             End If

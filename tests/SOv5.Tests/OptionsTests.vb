@@ -43,6 +43,12 @@ Public Class OptionsTests
                     .flp_mainBackColor.BackColor = Drawing.Color.FromArgb(255, 10, 20, 30)
                     .ckb_bottomBar_btBorders.Checked = True
                     .bt_saveTheme.PerformClick()
+                    ' The preview gives each button whose border box is ticked a border.
+                    For Each box In {.ckb_topMenu_btBorders, .ckb_serieFilter_bt_border, .ckb_middleView_btBorders}
+                        box.Checked = True
+                    Next
+                    Click(.bt_testTheme)
+                    Assert.All({ .bt_test_topLeft, .bt_rightMenu, .bt_serieFilter, .bt_test_middle, .bt_test_bottom}, Sub(b) Assert.Equal(1, b.FlatAppearance.BorderSize))
                     .Close()
                 End With
                 Program.formOptions.Close()
@@ -103,12 +109,33 @@ Public Class OptionsTests
                     .tb_fSystemMin.Text = "soon"
                     .tb_fSystemSeparation.Text = "_"
                     Click(.bt_saveAllMediaFiles)
+                    .tb_fSystemMin.Text = "0"
+                    Click(.bt_saveAllMediaFiles)
                     .Close()
                 End With
                 Assert.Equal("avi", readLineTextFile(fileConfig, 61))
                 Assert.Equal("60", readLineTextFile(fileConfig, 25))
                 Assert.Equal("_", readLineTextFile(fileConfig, 65))
                 Assert.Equal(3600000, Main.tmr_fSystemMonitor.Interval)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FeedTimesThatAreNotPositiveKeepTheSavedOnes()
+        Run(Sub()
+                StartMain()
+                AnswerDialogs(DialogResult.OK)
+                With options()
+                    .ckb_rssActive.Checked = True
+                    .tb_rssUpdateTime.Text = "soon"
+                    Click(.lbl_rssSaveSettings)
+                    .ckb_rssNewsActive.Checked = True
+                    .tb_rssNewsUpdateTime.Text = "0"
+                    Click(.lbl_rssNewsSaveSetting)
+                    .Close()
+                End With
+                Assert.Equal({"20", "30"}, {readLineTextFile(fileConfig, 30), readLineTextFile(fileConfig, 33)})
+                Assert.Equal({1200000, 1800000}, {Main.tmr_rssGetFeed.Interval, Main.tmr_rssGetFeedNews.Interval})
             End Sub)
     End Sub
 End Class

@@ -68,6 +68,15 @@ Public Class SeriesDatabaseTests
                 StartMain()
                 UseStub()
                 AnswerDialogs(DialogResult.OK)
+                ' Add and Exit with no result chosen adds nothing.
+                Main.bt_addSerie.PerformClick()
+                With Program.form_addSeries
+                    .tb_searchSerie.Text = "harbor"
+                    .bt_searchSerie.PerformClick()
+                    .bt_addExit.PerformClick()
+                    Assert.True(.Visible)
+                    .Close()
+                End With
                 addSerie("999999")
                 WaitIdle()
                 Assert.Contains(readLineTextFile(langPath, 76), Messages)

@@ -31,6 +31,11 @@ Public Class SeriesListTests
                 WriteSerie("204", "Delta", "1;1;2010-01-01;false")
                 archive("204")
                 StartMain()
+                ' A reload shows the loading screen until the list is drawn.
+                drawSeriesList(1, False, "", True)
+                Assert.True(Main.panel_wait.Visible)
+                WaitIdle()
+                Assert.False(Main.panel_wait.Visible)
 
                 Main.bt_toSee.PerformClick()
                 WaitIdle()
@@ -95,6 +100,22 @@ Public Class SeriesListTests
     End Sub
 
     <Fact>
+    Public Sub EpisodeWithoutANumberIsListedAndUnmarked()
+        Run(Sub()
+                WriteSerie("402", "Show", "1;;2010-01-01;false", "1;2;2010-01-08;true")
+                StartMain()
+                Assert.Equal({"Show"}, listed())
+                Click(panelOf("402").lbl__bt_serieSeasonsEpisodes)
+                WaitIdle()
+                Click(Main.flp_leftSide.Controls(0).Controls("bt_season1"))
+                WaitIdle()
+                Click(Main.flp_leftSide.Controls("pnl_episodes2").Controls("cb_viewed"))
+                WaitIdle()
+                Assert.Equal({"1."}, seen("402"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EpisodeRowShowsDetailsAndSavesComments()
         Run(Sub()
                 WriteSerie("501", "Show", "1;1;2010-01-01;false", "1;2;2010-01-08;false")
@@ -107,6 +128,12 @@ Public Class SeriesListTests
                 Main.pnl_episodeDetails.rtb_episodeComments.Text = "great cliffhanger"
                 Click(Main.pnl_episodeDetails.lbl_saveEpComments)
                 Assert.Equal("great cliffhanger", ReadSerie("501").Elements("Episode")(1).Element("comments").Value)
+
+                ' A selection that names no stored episode saves and opens nothing.
+                selectedEpisode = "9"
+                Click(Main.pnl_episodeDetails.pb_episodeBanner)
+                Click(Main.pnl_episodeDetails.lbl_saveEpComments)
+                Assert.Equal(1, Messages.Count)
             End Sub)
     End Sub
 
