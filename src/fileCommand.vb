@@ -146,8 +146,8 @@ Module fileCommand
     ''' keywords, 5 excluded keywords. The defaults set below hold when the file is missing.
     ''' </summary>
     Public Function getSerieConfig(serieId As String) As serieConfig
-        If serieId <> "" AndAlso Not IsNothing(getSerie(serieId)) Then
-            Dim _tempSerieItem As Serie = getSerie(serieId)
+        Dim _tempSerieItem As Serie = getSerie(serieId)
+        If serieId <> "" AndAlso Not IsNothing(_tempSerieItem) Then
             Dim _tempSerieConfig As New serieConfig
             With _tempSerieConfig
                 .followRss = False
