@@ -83,7 +83,7 @@ Class rssItem
     ''' is assigned is kept as it is, with no conversion to String.
     ''' </summary>
     Private _attributeToMatchId
-    Private _atrributeToMatchValue
+    Private _attributeToMatchValue
     Private _subAttributes As List(Of attributesAndCommands)
 
 
@@ -124,12 +124,12 @@ Class rssItem
         End Set
     End Property
 
-    Public Property atrributeToMatchValue()
+    Public Property attributeToMatchValue()
         Get
-            Return _atrributeToMatchValue
+            Return _attributeToMatchValue
         End Get
         Set(ByVal value)
-            _atrributeToMatchValue = value
+            _attributeToMatchValue = value
         End Set
     End Property
 
