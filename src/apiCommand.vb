@@ -741,13 +741,13 @@ Module apiCommand
             bWorker_updateDatabase.ReportProgress((iProgress * 100) / fileCommand.seriesList.Count)
         Next
     End Sub
-    Private Sub bWorker_bWorker_updateDatabaseProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bWorker_updateDatabase.ProgressChanged
+    Private Sub bWorker_updateDatabaseProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bWorker_updateDatabase.ProgressChanged
         frm_main.lbl_wait.Text = fileCommand.readLineTextFile(visuals.langPath, 17) + ": " + e.ProgressPercentage.ToString + "%"
 
         frm_main.prg_wait.Refresh()
         frm_main.prg_wait.Value = e.ProgressPercentage
     End Sub
-    Private Sub bWorker_bWorker_updateDatabaseWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bWorker_updateDatabase.RunWorkerCompleted
+    Private Sub bWorker_updateDatabaseWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bWorker_updateDatabase.RunWorkerCompleted
         frm_main.showLoadingScreen(False, False, "left")
 
         'Clean tmp

@@ -453,7 +453,7 @@ Module fileCommand
     End Sub
 
 
-    Private Sub bWorke_buildFileSystemProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bWorker_buildFileSystem.ProgressChanged
+    Private Sub bWorker_buildFileSystemProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bWorker_buildFileSystem.ProgressChanged
         ' Values above 100 are treated as a cancel request and never reach the bar.
         If e.ProgressPercentage > 100 Then
             bWorker_buildFileSystem.CancelAsync()
@@ -464,7 +464,7 @@ Module fileCommand
         End If
     End Sub
 
-    Private Sub bWorker_bWorker_buildFileSystemWorkCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bWorker_buildFileSystem.RunWorkerCompleted
+    Private Sub bWorker_buildFileSystemWorkCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles bWorker_buildFileSystem.RunWorkerCompleted
         ' The tree is rebuilt only when the file count changed or a redraw was asked for. The same
         ' count with different files keeps the old tree.
         If tempFileList.Count <> fSystem_oldTotalFilesCount Or fsystem_redrawFlag Then

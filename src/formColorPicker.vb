@@ -179,7 +179,7 @@ Public Class formColorPicker
     ''' the dialog returns is what the preview and the save read. sender is late-bound, so each
     ''' handled control needs a BackColor property.
     ''' </summary>
-    Private Sub flp_leftMenu_backColor_DoubleClick(sender As Object, e As EventArgs) Handles pnl_flp_leftSide.DoubleClick,
+    Private Sub colorSwatch_DoubleClick(sender As Object, e As EventArgs) Handles pnl_flp_leftSide.DoubleClick,
                                                                                              flp_bottomBar_backcolor.DoubleClick,
                                                                                              flp_bottomBar_btHovercolor.DoubleClick,
                                                                                              flp_bottomBar_btPresscolor.DoubleClick,

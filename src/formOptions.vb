@@ -186,7 +186,7 @@ Public Class formOptions
     ''' This handles Click rather than CheckedChanged, so setting Checked in Load never writes the
     ''' file. By the time Click fires, Checked already holds the new state.
     ''' </summary>
-    Private Sub ckb_updateHours_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_updateHours.Click
+    Private Sub ckb_updateHours_Click(sender As Object, e As EventArgs) Handles ckb_updateHours.Click
         Dim hh As String = readLineTextFile(fileConfig, 44).Split(";")(1).ToString
         writeLineTextFile(fileConfig, 44, sender.checked.ToString.ToLower + ";" + hh)
         ' The lower-case "true"/"false" string converts to Boolean on assignment.
@@ -197,36 +197,36 @@ Public Class formOptions
         writeLineTextFile(fileConfig, 44, ckb_updateHours.Checked.ToString.ToLower + ";" + cb_updateHours.SelectedItem.ToString)
     End Sub
 
-    Private Sub ckb_seeUpdatedSeries_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_seeUpdatedSeries.Click
+    Private Sub ckb_seeUpdatedSeries_Click(sender As Object, e As EventArgs) Handles ckb_seeUpdatedSeries.Click
         writeLineTextFile(fileConfig, 26, sender.checked.ToString.ToLower)
     End Sub
 
-    Private Sub ckb_minimizeToTray_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_minimizeToTray.Click
+    Private Sub ckb_minimizeToTray_Click(sender As Object, e As EventArgs) Handles ckb_minimizeToTray.Click
 
         writeLineTextFile(fileConfig, 45, sender.checked.ToString.ToLower)
     End Sub
 
 
-    Private Sub ckb_getInternetImg_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_getInternetImg.Click
+    Private Sub ckb_getInternetImg_Click(sender As Object, e As EventArgs) Handles ckb_getInternetImg.Click
         writeLineTextFile(fileConfig, 47, sender.checked.ToString.ToLower)
     End Sub
 
-    Private Sub ckb_changeImages_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_changeImages.Click
+    Private Sub ckb_changeImages_Click(sender As Object, e As EventArgs) Handles ckb_changeImages.Click
         writeLineTextFile(fileConfig, 48, sender.checked.ToString.ToLower)
         ' The string converts to Boolean and starts or stops image switching immediately.
         frm_main.tbl_serieActorsImages.tmr_changeImages.Enabled = sender.checked.ToString.ToLower
     End Sub
 
-    Private Sub ckb_checkSONews_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_checkSONews.Click
+    Private Sub ckb_checkSONews_Click(sender As Object, e As EventArgs) Handles ckb_checkSONews.Click
         writeLineTextFile(fileConfig, 49, sender.checked.ToString.ToLower)
         ' Starts or stops the news timer immediately as well as saving the setting.
         frm_main.tmr_rssGetSO.Enabled = sender.checked.ToString.ToLower
     End Sub
 
-    Private Sub ckb_checkForUpdates_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_checkForUpdates.Click
+    Private Sub ckb_checkForUpdates_Click(sender As Object, e As EventArgs) Handles ckb_checkForUpdates.Click
         writeLineTextFile(fileConfig, 60, sender.checked.ToString.ToLower)
     End Sub
-    Private Sub bt_overrideLastUpdate_Click_1(sender As Object, e As EventArgs) Handles bt_overrideLastUpdate.Click
+    Private Sub bt_overrideLastUpdate_Click(sender As Object, e As EventArgs) Handles bt_overrideLastUpdate.Click
         ' Setting lastUpdated to "1" on every series and episode makes the next database update
         ' refresh all of them, as lbl_overrideText describes. Each series is written to its XML as
         ' it is processed.
@@ -251,7 +251,7 @@ Public Class formOptions
     ''' <summary>
     ''' Only a right-button double click opens testd.
     ''' </summary>
-    Private Sub lbl_aboutSO_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lbl_aboutSO.DoubleClick
+    Private Sub lbl_aboutSO_DoubleClick(sender As Object, e As MouseEventArgs) Handles lbl_aboutSO.DoubleClick
         If e.Button = MouseButtons.Right Then
             testd.Show()
         End If
@@ -347,7 +347,7 @@ Public Class formOptions
         End If
     End Sub
 
-    Private Sub cb_rssActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssActive.CheckedChanged
+    Private Sub ckb_rssActive_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_rssActive.CheckedChanged
         writeLineTextFile(fileConfig, 27, sender.checked.ToString.ToLower)
         pnl_rssSeries.Enabled = sender.checked
         If Not tb_rssUpdateTime.Text = "" Then
@@ -359,7 +359,7 @@ Public Class formOptions
         frm_main.tmr_rssGetFeed.Enabled = sender.checked
     End Sub
 
-    Private Sub lbl_rssSaveSettings_Click_(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
+    Private Sub lbl_rssSaveSettings_Click(sender As Object, e As EventArgs) Handles lbl_rssSaveSettings.Click
         ' A time that is not a positive whole number goes back to the saved one.
         Dim minutes As Integer
         If Not Integer.TryParse(tb_rssUpdateTime.Text, minutes) OrElse minutes < 1 Then tb_rssUpdateTime.Text = readLineTextFile(fileConfig, 30)

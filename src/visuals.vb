@@ -1233,7 +1233,7 @@ Module visuals
         tempSeriesPanels.Sort()
     End Sub
 
-    Private Sub bWorker_bWorker_drawSeriesListProgressChanged(ByVal sender As Object,
+    Private Sub bWorker_drawSeriesListProgressChanged(ByVal sender As Object,
             ByVal e As System.ComponentModel.ProgressChangedEventArgs) _
             Handles bWorker_drawSeriesList.ProgressChanged
 
@@ -1243,7 +1243,7 @@ Module visuals
 
     End Sub
 
-    Private Sub bWorker_bWorker_drawSeriesListWorkCompleted(ByVal sender As Object,
+    Private Sub bWorker_drawSeriesListWorkCompleted(ByVal sender As Object,
                 ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _
                 Handles bWorker_drawSeriesList.RunWorkerCompleted
         'When the backGroundWorker is finished!
@@ -1522,7 +1522,7 @@ Module visuals
 
     End Sub
 
-    Private Sub bWorker_bWorker_drawEpisodesListProgressChanged(ByVal sender As Object,
+    Private Sub bWorker_drawEpisodesListProgressChanged(ByVal sender As Object,
         ByVal e As System.ComponentModel.ProgressChangedEventArgs) _
         Handles bWorker_drawEpisodesList.ProgressChanged
 
@@ -1532,7 +1532,7 @@ Module visuals
 
     End Sub
 
-    Private Sub bWorker_bWorker_drawEpisodesListWorkCompleted(ByVal sender As Object,
+    Private Sub bWorker_drawEpisodesListWorkCompleted(ByVal sender As Object,
         ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) _
         Handles bWorker_drawEpisodesList.RunWorkerCompleted
 
