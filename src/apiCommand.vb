@@ -34,10 +34,10 @@ Module apiCommand
             client.Headers("content-type") = "application/json"
             sendData = System.Text.Encoding.Default.GetBytes(JsonConvert.SerializeObject(sendInfo, Formatting.Indented))
             reply = client.UploadData(readLineTextFile(fileConfig, 66) + "/login", "post", sendData)
-            Dim thisResponde As String = System.Text.Encoding.Default.GetString(reply)
+            Dim thisResponse As String = System.Text.Encoding.Default.GetString(reply)
             client.Dispose()
 
-            Dim apiReply As JObject = JObject.Parse(thisResponde)
+            Dim apiReply As JObject = JObject.Parse(thisResponse)
 
             'Mantain this token good
             frm_main.tmr_refreshToken.Start()
@@ -87,16 +87,16 @@ Module apiCommand
         'If the token isn't getted, return nothing
         If apiToken = "" Then Return toReturn
 
-        Dim maissaree As Boolean = True
+        Dim morePages As Boolean = True
         Dim i As Integer = 1
-        Dim no As Integer = 1
+        Dim lastPage As Integer = 1
 
-        While maissaree
+        While morePages
 
-            ' Paging: no starts at 1 so that page 1 is always fetched. After that, no takes the
-            ' server's last page number. With links.last = 3, pages 1, 2 and 3 are read, then i =
-            ' 4 ends the loop.
-            If i <= no Then
+            ' Paging: lastPage starts at 1 so that page 1 is always fetched. After that, lastPage
+            ' takes the server's last page number. With links.last = 3, pages 1, 2 and 3 are read,
+            ' then i = 4 ends the loop.
+            If i <= lastPage Then
 
                 Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/series/" + seriesId + "/episodes?page=" + i.ToString
                 Dim authentication As String = "Bearer " + apiToken
@@ -112,7 +112,7 @@ Module apiCommand
 
                     ' links.last is read on every page, so the final page count is whatever the
                     ' last reply says.
-                    no = jEpisodesList.SelectToken("links").SelectToken("last")
+                    lastPage = jEpisodesList.SelectToken("links").SelectToken("last")
 
                     Dim jData = New Object
                     jData = jEpisodesList.SelectToken("data")
@@ -190,27 +190,27 @@ Module apiCommand
                     Return toReturn
                 End Try
             Else
-                maissaree = False
+                morePages = False
             End If
 
         End While
 
         ' Starts at 1, so buckets 0 and 1 always exist, even when every episode is a special.
-        Dim lastSessionNo As Integer = 1
+        Dim lastSeasonNo As Integer = 1
         Dim seasons As New List(Of Season)
         For Each e As Episode In toReturn
             Dim newSeason As New Season
 
             If e.airedSeason = "0" Then
-            ElseIf e.airedSeason > lastSessionNo Then
-                lastSessionNo = e.airedSeason
+            ElseIf e.airedSeason > lastSeasonNo Then
+                lastSeasonNo = e.airedSeason
             End If
 
         Next
 
         ' One bucket per season number, with index 0 for specials. If the episodes are in seasons
         ' 0, 1 and 3, four buckets 0..3 are made and bucket 2 stays empty.
-        For seasonIndex As Integer = 0 To lastSessionNo
+        For seasonIndex As Integer = 0 To lastSeasonNo
             Dim newSeason As New Season
             Dim newEpList As New List(Of Episode)
             newSeason.ep = newEpList
@@ -270,11 +270,11 @@ Module apiCommand
             client.Headers("Authorization") = authentication
             reply = client.DownloadData(apiUrl)
 
-            Dim thisResponde As String = System.Text.Encoding.UTF8.GetString(reply)
+            Dim thisResponse As String = System.Text.Encoding.UTF8.GetString(reply)
 
             client.Dispose()
 
-            Dim apiReply As JObject = JObject.Parse(thisResponde)
+            Dim apiReply As JObject = JObject.Parse(thisResponse)
 
             With episode
                 ' JSON arrays are stored as one comma-separated string: ["Ann","Bo"] becomes
@@ -373,11 +373,11 @@ Module apiCommand
             client.Headers("Authorization") = authentication
             reply = client.DownloadData(apiUrl)
 
-            Dim thisResponde As String = System.Text.Encoding.UTF8.GetString(reply)
+            Dim thisResponse As String = System.Text.Encoding.UTF8.GetString(reply)
 
             client.Dispose()
 
-            Dim apiReply As JObject = JObject.Parse(thisResponde)
+            Dim apiReply As JObject = JObject.Parse(thisResponse)
 
 
             With toReturn
@@ -894,12 +894,12 @@ Module apiCommand
 
             Try
 
-                Dim serieConfg As New System.IO.StreamWriter(pathToSave + tempAddSerie.id + ".cfg", False)
+                Dim serieConfigWriter As New System.IO.StreamWriter(pathToSave + tempAddSerie.id + ".cfg", False)
 
                 If fileCommand.readLineTextFile(visuals.fileConfig, 27).ToLower = "true" Then
                     ' The three yes/no answers are saved as "true" or "false". The first input
                     ' suggests the series name with spaces replaced by ';'.
-                    serieConfg.WriteLine(IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 50) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
+                    serieConfigWriter.WriteLine(IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 50) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
                                         IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 51) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
                                         IIf(MsgBox(fileCommand.readLineTextFile(visuals.langPath, 124) + "?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes, "true", "false") + vbNewLine +
                                         InputBox(fileCommand.readLineTextFile(visuals.langPath, 53) + "?", , tempAddSerie.seriesName.Replace(" ", ";")) + vbNewLine +
@@ -907,13 +907,13 @@ Module apiCommand
                 Else
                     ' The defaults are false, false, true, the name with ';' in place of spaces, and
                     ' an empty fifth line.
-                    serieConfg.WriteLine("false" + vbNewLine +
+                    serieConfigWriter.WriteLine("false" + vbNewLine +
                                         "false" + vbNewLine +
                                         "true" + vbNewLine +
                                         tempAddSerie.seriesName.Replace(" ", ";") + vbNewLine + "")
                 End If
 
-                serieConfg.Close()
+                serieConfigWriter.Close()
 
             Catch ex As Exception
                 visuals.showError("add serie create serieConfg", ex)
@@ -958,12 +958,12 @@ Module apiCommand
             ' The name is escaped so spaces and symbols stay inside the query value. Nothing is
             ' searched as an empty name.
             Dim apiUrl As String = readLineTextFile(fileConfig, 66) + "/search/series?name=" + Uri.EscapeDataString(If(varSerieName, ""))
-            Dim autentication As String = "Bearer " + apiToken
+            Dim authentication As String = "Bearer " + apiToken
             Dim client As New System.Net.WebClient
             Dim reply As Byte()
 
             client.Headers("content-type") = "application/json"
-            client.Headers("Authorization") = autentication
+            client.Headers("Authorization") = authentication
             reply = client.DownloadData(apiUrl)
 
             Dim results As JObject = JObject.Parse(System.Text.Encoding.UTF8.GetString(reply))

@@ -19,7 +19,7 @@ Module fileCommand
     Private Property fSystem_oldUnseenCount As Integer
     Private Property fSystem_tempUnseenEps As Integer
     Private Property fsystem_redrawFlag As Boolean
-    Public Property fSystemTemFileType As String
+    Public Property fSystemTempFileType As String
 
     Public Sub writeSerieToXml(serie As Serie)
         Try
@@ -362,7 +362,7 @@ Module fileCommand
             tempFileList.Clear()
 
             For Each _fileExt As String In readLineTextFile(fileConfig, 61).Split(";")
-                fSystemTemFileType = _fileExt
+                fSystemTempFileType = _fileExt
                 progressPercent = 0
                 For Each foundFile As String In Directory.GetFiles(directory_files, "*." & _fileExt, SearchOption.AllDirectories)
                     Dim _tempFileFS As New soFiles
@@ -458,7 +458,7 @@ Module fileCommand
         If e.ProgressPercentage > 100 Then
             bWorker_buildFileSystem.CancelAsync()
         Else
-            frm_main.lbl_waitRight.Text = readLineTextFile(langPath, 141) & "(" & fSystemTemFileType & ")  " & e.ProgressPercentage.ToString & "%"
+            frm_main.lbl_waitRight.Text = readLineTextFile(langPath, 141) & "(" & fSystemTempFileType & ")  " & e.ProgressPercentage.ToString & "%"
             frm_main.prg_waitRight.Refresh()
             frm_main.prg_waitRight.Value = e.ProgressPercentage
         End If

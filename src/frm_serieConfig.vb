@@ -195,7 +195,7 @@ Public Class frm_serieConfig
         serieObj = getSerie(selectedSerieId)
         serieObj.comments = rtb_serieComments.Text
         writeSerieToXml(serieObj)
-        frm_main.tbl_serieActorsImages.rtb_serieCommentss.Text = readLineTextFile(langPath, 101) & ": " & serieObj.comments
+        frm_main.tbl_serieActorsImages.rtb_serieComments.Text = readLineTextFile(langPath, 101) & ": " & serieObj.comments
         MsgBox(readLineTextFile(langPath, 67)) 'gravado com sucesso
 
 

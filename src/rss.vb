@@ -81,11 +81,11 @@ Module rss
             Dim XMLnameSpaceLink As String = readLineTextFile(fileConfig, 8)
             Dim XMLelement1_name As String = readLineTextFile(fileConfig, 9)
             Dim XMLelement2_name As String = readLineTextFile(fileConfig, 10)
-            Dim XMLattribute_Value As Boolean = readLineTextFile(fileConfig, 11)
-            Dim XMLattribute1_name As String = readLineTextFile(fileConfig, 12)
-            Dim XMLattribute2_name As String = readLineTextFile(fileConfig, 13)
-            Dim XMLattribute_add3id As String = readLineTextFile(fileConfig, 14)
-            Dim XMLattribute_add3id_char As Char = readLineTextFile(fileConfig, 16)
+            Dim XMLuseAttributes As Boolean = readLineTextFile(fileConfig, 11)
+            Dim XMLattributeToMatch_name As String = readLineTextFile(fileConfig, 12)
+            Dim XMLattribute1_name As String = readLineTextFile(fileConfig, 13)
+            Dim XMLattribute2_name As String = readLineTextFile(fileConfig, 14)
+            Dim XMLseparationChar As Char = readLineTextFile(fileConfig, 16)
 
             Try
                 Dim seriesWithRss As New List(Of serieConfig)
@@ -156,20 +156,20 @@ Module rss
                                         End If
                                     End If
 
-                                    If XMLattribute_Value.ToString.ToLower = "true" And XMLattribute1_name <> "" Then
-                                        Dim title1_AttributeValues As XmlAttributeCollection
+                                    If XMLuseAttributes.ToString.ToLower = "true" And XMLattributeToMatch_name <> "" Then
+                                        Dim matchAttributes As XmlAttributeCollection
                                         Try
-                                            title1_AttributeValues = node.SelectSingleNode(XMLattribute1_name).Attributes
+                                            matchAttributes = node.SelectSingleNode(XMLattributeToMatch_name).Attributes
                                         Catch ex As Exception
-                                            title1_AttributeValues = Nothing
+                                            matchAttributes = Nothing
                                         End Try
 
-                                        If Not IsNothing(title1_AttributeValues) Then
-                                            For Each attribute As XmlAttribute In title1_AttributeValues
-                                                If attribute.Name = XMLattribute2_name Then
+                                        If Not IsNothing(matchAttributes) Then
+                                            For Each attribute As XmlAttribute In matchAttributes
+                                                If attribute.Name = XMLattribute1_name Then
                                                     .attribute1_Value = attribute.Value.ToString
                                                 End If
-                                                If attribute.Name = XMLattribute_add3id Then
+                                                If attribute.Name = XMLattribute2_name Then
                                                     .attribute2_Value = attribute.Value.ToString
                                                 End If
                                             Next
@@ -183,7 +183,7 @@ Module rss
                                 Dim existsItemInList As Boolean = False
                                 If readLineTextFile(fileConfig, 15).ToLower = "true" And Not IsNothing(newXMLrssItem.element1_value) Then
 
-                                    existsItemInList = frm_main.epFailedMatch(serieConfig.serieId, newXMLrssItem.element1_value, XMLattribute_add3id_char)
+                                    existsItemInList = frm_main.epFailedMatch(serieConfig.serieId, newXMLrssItem.element1_value, XMLseparationChar)
                                 End If
 
                                 For Each itemSerie As rssItemSerie In rssItemsList
@@ -204,9 +204,9 @@ Module rss
                                         End If
                                         If readLineTextFile(fileConfig, 19).ToLower = "true" Then
                                             Try
-                                                Dim newDwbClientNews As New WebClient
-                                                newDwbClientNews.DownloadFile(newXMLrssItem.element1_value, IIf(readLineTextFile(fileConfig, 56).EndsWith("/"), readLineTextFile(fileConfig, 56) + Path.GetFileName(newXMLrssItem.element1_value), readLineTextFile(fileConfig, 56) + "/" + Path.GetFileName(newXMLrssItem.element1_value)))
-                                                newDwbClientNews.Dispose()
+                                                Dim downloadClient As New WebClient
+                                                downloadClient.DownloadFile(newXMLrssItem.element1_value, IIf(readLineTextFile(fileConfig, 56).EndsWith("/"), readLineTextFile(fileConfig, 56) + Path.GetFileName(newXMLrssItem.element1_value), readLineTextFile(fileConfig, 56) + "/" + Path.GetFileName(newXMLrssItem.element1_value)))
+                                                downloadClient.Dispose()
                                             Catch ex As Exception
                                                 showError("Failed download file in element1", ex)
                                             End Try
@@ -225,9 +225,9 @@ Module rss
                                         End If
                                         If readLineTextFile(fileConfig, 22).ToLower = "true" Then
                                             Try
-                                                Dim newDwbClientNews As New WebClient
-                                                newDwbClientNews.DownloadFile(newXMLrssItem.element2_value, IIf(readLineTextFile(fileConfig, 57).EndsWith("/"), readLineTextFile(fileConfig, 57) + Path.GetFileName(newXMLrssItem.element2_value), readLineTextFile(fileConfig, 57) + "/" + Path.GetFileName(newXMLrssItem.element2_value)))
-                                                newDwbClientNews.Dispose()
+                                                Dim downloadClient As New WebClient
+                                                downloadClient.DownloadFile(newXMLrssItem.element2_value, IIf(readLineTextFile(fileConfig, 57).EndsWith("/"), readLineTextFile(fileConfig, 57) + Path.GetFileName(newXMLrssItem.element2_value), readLineTextFile(fileConfig, 57) + "/" + Path.GetFileName(newXMLrssItem.element2_value)))
+                                                downloadClient.Dispose()
                                             Catch ex As Exception
                                                 showError("Failed download file in element2", ex)
                                             End Try
@@ -246,9 +246,9 @@ Module rss
                                         End If
                                         If readLineTextFile(fileConfig, 51).ToLower = "true" Then
                                             Try
-                                                Dim newDwbClientNews As New WebClient
-                                                newDwbClientNews.DownloadFile(newXMLrssItem.attribute1_Value, IIf(readLineTextFile(fileConfig, 58).EndsWith("/"), readLineTextFile(fileConfig, 58) + Path.GetFileName(newXMLrssItem.attribute1_Value), readLineTextFile(fileConfig, 58) + "/" + Path.GetFileName(newXMLrssItem.attribute1_Value)))
-                                                newDwbClientNews.Dispose()
+                                                Dim downloadClient As New WebClient
+                                                downloadClient.DownloadFile(newXMLrssItem.attribute1_Value, IIf(readLineTextFile(fileConfig, 58).EndsWith("/"), readLineTextFile(fileConfig, 58) + Path.GetFileName(newXMLrssItem.attribute1_Value), readLineTextFile(fileConfig, 58) + "/" + Path.GetFileName(newXMLrssItem.attribute1_Value)))
+                                                downloadClient.Dispose()
                                             Catch ex As Exception
                                                 showError("Failed download file in att1", ex)
                                             End Try
@@ -267,9 +267,9 @@ Module rss
                                         End If
                                         If readLineTextFile(fileConfig, 54).ToLower = "true" Then
                                             Try
-                                                Dim newDwbClientNews As New WebClient
-                                                newDwbClientNews.DownloadFile(newXMLrssItem.attribute2_Value, IIf(readLineTextFile(fileConfig, 59).EndsWith("/"), readLineTextFile(fileConfig, 59) + Path.GetFileName(newXMLrssItem.attribute2_Value), readLineTextFile(fileConfig, 59) + "/" + Path.GetFileName(newXMLrssItem.attribute2_Value)))
-                                                newDwbClientNews.Dispose()
+                                                Dim downloadClient As New WebClient
+                                                downloadClient.DownloadFile(newXMLrssItem.attribute2_Value, IIf(readLineTextFile(fileConfig, 59).EndsWith("/"), readLineTextFile(fileConfig, 59) + Path.GetFileName(newXMLrssItem.attribute2_Value), readLineTextFile(fileConfig, 59) + "/" + Path.GetFileName(newXMLrssItem.attribute2_Value)))
+                                                downloadClient.Dispose()
                                             Catch ex As Exception
                                                 showError("Failed download file in att2", ex)
                                             End Try

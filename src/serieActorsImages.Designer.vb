@@ -27,7 +27,7 @@ Partial Class serieActorsImages
         Me.flp_serieDetailsActorsMain = New System.Windows.Forms.FlowLayoutPanel()
         Me.flp_serieDetailsBanners = New System.Windows.Forms.FlowLayoutPanel()
         Me.flp_serieDetailsSeasons = New System.Windows.Forms.FlowLayoutPanel()
-        Me.rtb_serieCommentss = New System.Windows.Forms.RichTextBox()
+        Me.rtb_serieComments = New System.Windows.Forms.RichTextBox()
         Me.tmr_changeImages = New System.Windows.Forms.Timer(Me.components)
         Me.tbl_serieDetailsPics.SuspendLayout()
         Me.SuspendLayout()
@@ -39,7 +39,7 @@ Partial Class serieActorsImages
         Me.tbl_serieDetailsPics.Controls.Add(Me.flp_serieDetailsActorsMain, 0, 0)
         Me.tbl_serieDetailsPics.Controls.Add(Me.flp_serieDetailsBanners, 0, 1)
         Me.tbl_serieDetailsPics.Controls.Add(Me.flp_serieDetailsSeasons, 0, 2)
-        Me.tbl_serieDetailsPics.Controls.Add(Me.rtb_serieCommentss, 0, 3)
+        Me.tbl_serieDetailsPics.Controls.Add(Me.rtb_serieComments, 0, 3)
         Me.tbl_serieDetailsPics.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tbl_serieDetailsPics.Name = "tbl_serieDetailsPics"
         Me.tbl_serieDetailsPics.RowCount = 4
@@ -66,11 +66,11 @@ Partial Class serieActorsImages
         Me.flp_serieDetailsSeasons.Dock = System.Windows.Forms.DockStyle.Fill
         Me.flp_serieDetailsSeasons.Name = "flp_serieDetailsSeasons"
         '
-        'rtb_serieCommentss
+        'rtb_serieComments
         '
-        Me.rtb_serieCommentss.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.rtb_serieCommentss.Name = "rtb_serieCommentss"
-        Me.rtb_serieCommentss.ReadOnly = True
+        Me.rtb_serieComments.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.rtb_serieComments.Name = "rtb_serieComments"
+        Me.rtb_serieComments.ReadOnly = True
         '
         'tmr_changeImages
         '
@@ -92,6 +92,6 @@ Partial Class serieActorsImages
     Friend WithEvents flp_serieDetailsActorsMain As FlowLayoutPanel
     Friend WithEvents flp_serieDetailsBanners As FlowLayoutPanel
     Friend WithEvents flp_serieDetailsSeasons As FlowLayoutPanel
-    Friend WithEvents rtb_serieCommentss As RichTextBox
+    Friend WithEvents rtb_serieComments As RichTextBox
     Friend WithEvents tmr_changeImages As Timer
 End Class

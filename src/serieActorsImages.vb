@@ -23,7 +23,7 @@ Public Class serieActorsImages
             flp_serieDetailsSeasons.Controls.Add(newPicture(image, online, 100, 147))
         Next
 
-        rtb_serieCommentss.Text = readLineTextFile(langPath, 101) & ": " & serie.comments
+        rtb_serieComments.Text = readLineTextFile(langPath, 101) & ": " & serie.comments
     End Sub
 
     ''' <summary>

@@ -827,23 +827,23 @@ Module visuals
                                 End If
 
                                 If Item_Serie.Name.ToString = "Episode" Then
-                                    Dim episodio As New Episode
+                                    Dim newEpisode As New Episode
 
                                     'Episodes
                                     If IsNothing(Item_Serie.Elements("airedSeason").Value) Then
                                         If Not Item_Serie.Elements("SeasonNumber").Value = "" Then
-                                            episodio.airedSeason = Item_Serie.Elements("SeasonNumber").Value.ToString
+                                            newEpisode.airedSeason = Item_Serie.Elements("SeasonNumber").Value.ToString
                                         Else
                                             ' A missing or empty season becomes "0", so such
                                             ' episodes are treated as specials: forced seen, with
                                             ' no checkbox in the list.
-                                            episodio.airedSeason = "0"
+                                            newEpisode.airedSeason = "0"
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("airedSeason").Value = "" Then
-                                            episodio.airedSeason = Item_Serie.Elements("airedSeason").Value.ToString
+                                            newEpisode.airedSeason = Item_Serie.Elements("airedSeason").Value.ToString
                                         Else
-                                            episodio.airedSeason = "0"
+                                            newEpisode.airedSeason = "0"
                                         End If
                                     End If
 
@@ -851,168 +851,168 @@ Module visuals
                                     ' season, no value is assigned and the Episode default stays.
                                     If Not IsNothing(Item_Serie.Elements("absoluteNumber").Value) Then
                                         If Not Item_Serie.Elements("absoluteNumber").Value = "" Then
-                                            episodio.absoluteNumber = Item_Serie.Elements("absoluteNumber").Value.ToString
-                                        ElseIf episodio.airedSeason = "0" Then
-                                            episodio.absoluteNumber = "0"
+                                            newEpisode.absoluteNumber = Item_Serie.Elements("absoluteNumber").Value.ToString
+                                        ElseIf newEpisode.airedSeason = "0" Then
+                                            newEpisode.absoluteNumber = "0"
                                         End If
                                     Else
-                                        episodio.absoluteNumber = "0"
+                                        newEpisode.absoluteNumber = "0"
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("airedEpisodeNumber").Value) Then
                                         If Not Item_Serie.Elements("EpisodeNumber").Value = "" Then
-                                            episodio.airedEpisodeNumber = Item_Serie.Elements("EpisodeNumber").Value.ToString
+                                            newEpisode.airedEpisodeNumber = Item_Serie.Elements("EpisodeNumber").Value.ToString
                                         Else
-                                            episodio.airedEpisodeNumber = ""
+                                            newEpisode.airedEpisodeNumber = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("airedEpisodeNumber").Value = "" Then
-                                            episodio.airedEpisodeNumber = Item_Serie.Elements("airedEpisodeNumber").Value.ToString
+                                            newEpisode.airedEpisodeNumber = Item_Serie.Elements("airedEpisodeNumber").Value.ToString
                                         Else
-                                            episodio.airedEpisodeNumber = ""
+                                            newEpisode.airedEpisodeNumber = ""
                                         End If
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("episodeName").Value) Then
                                         If Not Item_Serie.Elements("EpisodeName").Value = "" Then
-                                            episodio.episodeName = Item_Serie.Elements("EpisodeName").Value.ToString
+                                            newEpisode.episodeName = Item_Serie.Elements("EpisodeName").Value.ToString
                                         Else
-                                            episodio.episodeName = ""
+                                            newEpisode.episodeName = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("episodeName").Value = "" Then
-                                            episodio.episodeName = Item_Serie.Elements("episodeName").Value.ToString
+                                            newEpisode.episodeName = Item_Serie.Elements("episodeName").Value.ToString
                                         Else
-                                            episodio.episodeName = ""
+                                            newEpisode.episodeName = ""
                                         End If
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("firstAired").Value) Then
                                         If Not Item_Serie.Elements("FirstAired").Value = "" Then
-                                            episodio.firstAired = Item_Serie.Elements("FirstAired").Value.ToString
+                                            newEpisode.firstAired = Item_Serie.Elements("FirstAired").Value.ToString
                                         Else
-                                            episodio.firstAired = ""
+                                            newEpisode.firstAired = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("firstAired").Value = "" Then
-                                            episodio.firstAired = Item_Serie.Elements("firstAired").Value.ToString
+                                            newEpisode.firstAired = Item_Serie.Elements("firstAired").Value.ToString
                                         Else
-                                            episodio.firstAired = ""
+                                            newEpisode.firstAired = ""
                                         End If
                                     End If
 
                                     If Not Item_Serie.Elements("id").Value = "" Then
-                                        episodio.id = Item_Serie.Elements("id").Value.ToString
+                                        newEpisode.id = Item_Serie.Elements("id").Value.ToString
                                     Else
-                                        episodio.id = ""
+                                        newEpisode.id = ""
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("lastUpdated").Value) Then
                                         If Not Item_Serie.Elements("lastupdated").Value = "" Then
-                                            episodio.lastUpdated = Item_Serie.Elements("lastupdated").Value.ToString
+                                            newEpisode.lastUpdated = Item_Serie.Elements("lastupdated").Value.ToString
                                         Else
-                                            episodio.lastUpdated = ""
+                                            newEpisode.lastUpdated = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("lastUpdated").Value = "" Then
-                                            episodio.lastUpdated = Item_Serie.Elements("lastUpdated").Value.ToString
+                                            newEpisode.lastUpdated = Item_Serie.Elements("lastUpdated").Value.ToString
                                         Else
-                                            episodio.lastUpdated = ""
+                                            newEpisode.lastUpdated = ""
                                         End If
 
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("overview").Value) Then
                                         If Not Item_Serie.Elements("Overview").Value = "" Then
-                                            episodio.overview = Item_Serie.Elements("Overview").Value.ToString
+                                            newEpisode.overview = Item_Serie.Elements("Overview").Value.ToString
                                         Else
-                                            episodio.overview = ""
+                                            newEpisode.overview = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("overview").Value = "" Then
-                                            episodio.overview = Item_Serie.Elements("overview").Value.ToString
+                                            newEpisode.overview = Item_Serie.Elements("overview").Value.ToString
                                         Else
-                                            episodio.overview = ""
+                                            newEpisode.overview = ""
                                         End If
 
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("guestStars").Value) Then
                                         If Not Item_Serie.Elements("GuestStars").Value = "" Then
-                                            episodio.guestStars = Item_Serie.Elements("GuestStars").Value.ToString
+                                            newEpisode.guestStars = Item_Serie.Elements("GuestStars").Value.ToString
                                         Else
-                                            episodio.guestStars = ""
+                                            newEpisode.guestStars = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("guestStars").Value = "" Then
-                                            episodio.guestStars = Item_Serie.Elements("guestStars").Value.ToString
+                                            newEpisode.guestStars = Item_Serie.Elements("guestStars").Value.ToString
                                         Else
-                                            episodio.guestStars = ""
+                                            newEpisode.guestStars = ""
                                         End If
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("directors").Value) Then
                                         If Not Item_Serie.Elements("Director").Value = "" Then
-                                            episodio.directors = Item_Serie.Elements("Director").Value.ToString
+                                            newEpisode.directors = Item_Serie.Elements("Director").Value.ToString
                                         Else
-                                            episodio.directors = ""
+                                            newEpisode.directors = ""
 
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("directors").Value = "" Then
-                                            episodio.directors = Item_Serie.Elements("directors").Value.ToString
+                                            newEpisode.directors = Item_Serie.Elements("directors").Value.ToString
                                         Else
-                                            episodio.directors = ""
+                                            newEpisode.directors = ""
                                         End If
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("writers").Value) Then
                                         If Not Item_Serie.Elements("Writer").Value = "" Then
-                                            episodio.writers = Item_Serie.Elements("Writer").Value.ToString
+                                            newEpisode.writers = Item_Serie.Elements("Writer").Value.ToString
                                         Else
-                                            episodio.writers = ""
+                                            newEpisode.writers = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("writers").Value = "" Then
-                                            episodio.writers = Item_Serie.Elements("writers").Value.ToString
+                                            newEpisode.writers = Item_Serie.Elements("writers").Value.ToString
                                         Else
-                                            episodio.writers = ""
+                                            newEpisode.writers = ""
                                         End If
                                     End If
 
                                     If Not Item_Serie.Elements("filename").Value = "" Then
-                                        episodio.filename = Item_Serie.Elements("filename").Value.ToString
+                                        newEpisode.filename = Item_Serie.Elements("filename").Value.ToString
                                     Else
-                                        episodio.filename = ""
+                                        newEpisode.filename = ""
                                     End If
 
 
                                     If IsNothing(Item_Serie.Elements("imdbId").Value) Then
                                         If Not Item_Serie.Elements("imdbId").Value = "" Then
-                                            episodio.imdbId = Item_Serie.Elements("imdbId").Value.ToString
+                                            newEpisode.imdbId = Item_Serie.Elements("imdbId").Value.ToString
                                         Else
-                                            episodio.imdbId = ""
+                                            newEpisode.imdbId = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("imdbId").Value = "" Then
-                                            episodio.imdbId = Item_Serie.Elements("imdbId").Value.ToString
+                                            newEpisode.imdbId = Item_Serie.Elements("imdbId").Value.ToString
                                         Else
-                                            episodio.imdbId = ""
+                                            newEpisode.imdbId = ""
                                         End If
 
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("siteRating").Value) Then
                                         If Not Item_Serie.Elements("siteRating").Value = "" Then
-                                            episodio.siteRating = Item_Serie.Elements("siteRating").Value.ToString
+                                            newEpisode.siteRating = Item_Serie.Elements("siteRating").Value.ToString
                                         Else
-                                            episodio.siteRating = ""
+                                            newEpisode.siteRating = ""
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("siteRating").Value = "" Then
-                                            episodio.siteRating = Item_Serie.Elements("siteRating").Value.ToString
+                                            newEpisode.siteRating = Item_Serie.Elements("siteRating").Value.ToString
                                         Else
-                                            episodio.siteRating = ""
+                                            newEpisode.siteRating = ""
                                         End If
 
                                     End If
@@ -1020,63 +1020,63 @@ Module visuals
 
                                     If IsNothing(Item_Serie.Elements("siteRatingCount").Value) Then
                                         If Not Item_Serie.Elements("siteRatingCount").Value = "" Then
-                                            episodio.siteRatingCount = Item_Serie.Elements("siteRatingCount").Value.ToString
+                                            newEpisode.siteRatingCount = Item_Serie.Elements("siteRatingCount").Value.ToString
                                         Else
-                                            episodio.siteRatingCount = ""
+                                            newEpisode.siteRatingCount = ""
                                         End If
 
                                     Else
                                         If Not Item_Serie.Elements("siteRatingCount").Value = "" Then
-                                            episodio.siteRatingCount = Item_Serie.Elements("siteRatingCount").Value.ToString
+                                            newEpisode.siteRatingCount = Item_Serie.Elements("siteRatingCount").Value.ToString
                                         Else
-                                            episodio.siteRatingCount = ""
+                                            newEpisode.siteRatingCount = ""
                                         End If
                                     End If
 
                                     If Not Item_Serie.Elements("viewed").Value = "" Then
-                                        episodio.viewed = Item_Serie.Elements("viewed").Value.ToString
+                                        newEpisode.viewed = Item_Serie.Elements("viewed").Value.ToString
                                     Else
-                                        episodio.viewed = ""
+                                        newEpisode.viewed = ""
                                     End If
                                     ' String-to-number comparison. The loader never leaves
                                     ' airedSeason empty, but a non-numeric season throws here, and
                                     ' the outer Catch drops the whole series. Season 0 (specials)
                                     ' is always forced to seen, whatever the file says.
-                                    If episodio.airedSeason = 0 Then
-                                        episodio.viewed = "true"
+                                    If newEpisode.airedSeason = 0 Then
+                                        newEpisode.viewed = "true"
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("comments").Value) Then
                                         If Not Item_Serie.Elements("Comments").Value = "" Then
-                                            episodio.comments = Item_Serie.Elements("Comments").Value.ToString
+                                            newEpisode.comments = Item_Serie.Elements("Comments").Value.ToString
                                         Else
-                                            episodio.comments = ""
+                                            newEpisode.comments = ""
 
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("comments").Value = "" Then
-                                            episodio.comments = Item_Serie.Elements("comments").Value.ToString
+                                            newEpisode.comments = Item_Serie.Elements("comments").Value.ToString
                                         Else
-                                            episodio.comments = ""
+                                            newEpisode.comments = ""
                                         End If
                                     End If
 
                                     If IsNothing(Item_Serie.Elements("filePath").Value) Then
                                         If Not Item_Serie.Elements("filePath").Value = "" Then
-                                            episodio.filePath = Item_Serie.Elements("filePath").Value.ToString
+                                            newEpisode.filePath = Item_Serie.Elements("filePath").Value.ToString
                                         Else
-                                            episodio.filePath = ""
+                                            newEpisode.filePath = ""
 
                                         End If
                                     Else
                                         If Not Item_Serie.Elements("filePath").Value = "" Then
-                                            episodio.filePath = Item_Serie.Elements("filePath").Value.ToString
+                                            newEpisode.filePath = Item_Serie.Elements("filePath").Value.ToString
                                         Else
-                                            episodio.filePath = ""
+                                            newEpisode.filePath = ""
 
                                         End If
                                     End If
-                                    obj_serie.episodes.Add(episodio)
+                                    obj_serie.episodes.Add(newEpisode)
                                 End If
 
                             Next
@@ -1180,17 +1180,17 @@ Module visuals
 
 
                     'Color Text On Line
-                    Dim serieCorTexto As Color
-                    serieCorTexto = theme_panelSerie_normalTextColor
+                    Dim serieTextColor As Color
+                    serieTextColor = theme_panelSerie_normalTextColor
                     If item.status.ToLower = "ended".ToLower Then
-                        serieCorTexto = theme_panelSerie_endedColor
+                        serieTextColor = theme_panelSerie_endedColor
                     End If
 
                     If Not IsNothing(epNext) Then
                         ' A next episode airing today overrides the ended colour set just above,
                         ' because it is checked last.
                         If Serie.replaceDateString(epNext.firstAired) = Serie.replaceDate(Now) Then
-                            serieCorTexto = theme_panelSerie_todayTextColor
+                            serieTextColor = theme_panelSerie_todayTextColor
                         End If
                     End If
 
@@ -1207,7 +1207,7 @@ Module visuals
                                 CType(itemLabel, Label).BackColor = theme_panelSerie_bt_backColor
                                 CType(itemLabel, Label).ForeColor = theme_panelSerie_bt_textColor
                             Else
-                                CType(itemLabel, Label).ForeColor = serieCorTexto
+                                CType(itemLabel, Label).ForeColor = serieTextColor
                                 CType(itemLabel, Label).BackColor = theme_panelSerie_backColor
                             End If
                         End If

@@ -24,7 +24,7 @@ Public Class DetailsAndMediaTests
                     Assert.Equal({stubUrl & "banners/_cache/graphical/7001-g.jpg", stubUrl & "banners/_cache/graphical/7001-g2.jpg"},
                                  .flp_serieDetailsBanners.Controls.OfType(Of PictureBox).Select(Function(p) p.Tag))
                     Assert.Equal(3, .flp_serieDetailsSeasons.Controls.Count)
-                    Assert.Equal("Comments: rewatch in winter", .rtb_serieCommentss.Text)
+                    Assert.Equal("Comments: rewatch in winter", .rtb_serieComments.Text)
 
                     Assert.All(allControls(Main.tbl_serieActorsImages).OfType(Of PictureBox), Sub(p) Assert.NotNull(p.Image))
                     .loadSeriePics("9999")
