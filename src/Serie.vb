@@ -270,13 +270,13 @@
         ' text may therefore hold "-", "/" or ".", and all three are stripped below.
         Dim dataString As String = Format(data, "yyyy/MM/dd")
         If dataString.Contains("-") Then
-            dataString = dataString.ToString.Replace("-", "")
+            dataString = dataString.Replace("-", "")
         End If
         If dataString.Contains("/") Then
-            dataString = dataString.ToString.Replace("/", "")
+            dataString = dataString.Replace("/", "")
         End If
         If dataString.Contains(".") Then
-            dataString = dataString.ToString.Replace(".", "")
+            dataString = dataString.Replace(".", "")
         End If
         Return CType(dataString, Integer)
     End Function
@@ -290,13 +290,13 @@
     Public Shared Function replaceDateString(data As String) As Integer
         If data <> "" Then
             If data.Contains("-") Then
-                data = data.ToString.Replace("-", "")
+                data = data.Replace("-", "")
             End If
             If data.Contains("/") Then
-                data = data.ToString.Replace("/", "")
+                data = data.Replace("/", "")
             End If
             If data.Contains(".") Then
-                data = data.ToString.Replace(".", "")
+                data = data.Replace(".", "")
             End If
 
             Return CType(data, Integer)
@@ -331,7 +331,7 @@
             ' viewed is matched against "false" ignoring case, and a Nothing viewed throws here.
             ' And does not short-circuit, so replaceDateString also runs for an empty firstAired.
             ' It returns 0 for that, so the call has no effect on the result.
-            If ep.viewed.ToLower = "False".ToLower And ep.firstAired <> "" And replaceDateString(ep.firstAired) <= replaceDate(Now()) Then
+            If ep.viewed.ToLower = "false" And ep.firstAired <> "" And replaceDateString(ep.firstAired) <= replaceDate(Now()) Then
                 Return ep
             End If
         Next

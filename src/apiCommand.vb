@@ -114,8 +114,7 @@ Module apiCommand
                     ' last reply says.
                     lastPage = jEpisodesList.SelectToken("links").SelectToken("last")
 
-                    Dim jData = New Object
-                    jData = jEpisodesList.SelectToken("data")
+                    Dim jData = jEpisodesList.SelectToken("data")
 
                     For Each jsonEpisode As JObject In jData
                         Dim newEpisode As New Episode
@@ -199,8 +198,6 @@ Module apiCommand
         Dim lastSeasonNo As Integer = 1
         Dim seasons As New List(Of Season)
         For Each e As Episode In toReturn
-            Dim newSeason As New Season
-
             If e.airedSeason = "0" Then
             ElseIf e.airedSeason > lastSeasonNo Then
                 lastSeasonNo = e.airedSeason
@@ -457,8 +454,7 @@ Module apiCommand
 
             Dim jActorsList As JObject = JObject.Parse(System.Text.Encoding.UTF8.GetString(reply))
 
-            Dim jData = New Object
-            jData = jActorsList.SelectToken("data")
+            Dim jData = jActorsList.SelectToken("data")
 
             For Each jsonActor As JObject In jData
                 Dim newActor As New classActors
@@ -503,8 +499,7 @@ Module apiCommand
 
             Dim bannerList As JObject = JObject.Parse(System.Text.Encoding.UTF8.GetString(reply))
 
-            Dim jData = New Object
-            jData = bannerList.SelectToken("data")
+            Dim jData = bannerList.SelectToken("data")
 
             For Each jsonBanner As JObject In jData
                 Dim bannerName As String = jsonBanner.SelectToken("fileName")
@@ -563,7 +558,7 @@ Module apiCommand
                 If u.lastUpdated < updatedSerie.lastUpdated Then
 
                     'Check if system can put show updated
-                    If fileCommand.readLineTextFile(visuals.fileConfig, 26).ToLower = "true".ToLower Then
+                    If fileCommand.readLineTextFile(visuals.fileConfig, 26).ToLower = "true" Then
                         tempSeriesUpdated.Add(u)
                     End If
 
@@ -592,8 +587,7 @@ Module apiCommand
                     newSerie.genre = updatedSerie.genre
 
                     'Updating episodes
-                    Dim updatedEpList As New List(Of Episode)
-                    updatedEpList = getEpisodeListFromJson(u.id)
+                    Dim updatedEpList As List(Of Episode) = getEpisodeListFromJson(u.id)
                     ' The episode list is replaced only when the fetch succeeded. A Nothing result
                     ' keeps the stored episodes.
                     If Not IsNothing(updatedEpList) Then
@@ -605,9 +599,7 @@ Module apiCommand
                                     ' Episode details come from a separate request per episode, so
                                     ' that request is made only when the server copy is newer.
                                     If oldEp.lastUpdated < uEp.lastUpdated Then
-                                        Dim mergeEpisode As New Episode
-
-                                        mergeEpisode = mergeExtraEpisodeFromJson(uEp)
+                                        Dim mergeEpisode As Episode = mergeExtraEpisodeFromJson(uEp)
                                         If Not IsNothing(mergeEpisode) Then
                                             uEp.guestStars = mergeEpisode.guestStars
                                             uEp.directors = mergeEpisode.directors
@@ -751,7 +743,7 @@ Module apiCommand
         frm_main.showLoadingScreen(False, False, "left")
 
         'Clean tmp
-        If fileCommand.readLineTextFile(visuals.fileConfig, 26).ToLower = "true".ToLower Then
+        If fileCommand.readLineTextFile(visuals.fileConfig, 26).ToLower = "true" Then
             ' The updated-shows form is shown only when collection was enabled. Otherwise the list
             ' is emptied so it does not grow across runs.
             formSeriesUpdated.showSeriesUpdated()
@@ -968,9 +960,8 @@ Module apiCommand
 
             Dim results As JObject = JObject.Parse(System.Text.Encoding.UTF8.GetString(reply))
 
-            Dim jData = New Object
+            Dim jData = results.SelectToken("data")
             Dim result As New List(Of serieName)
-            jData = results.SelectToken("data")
 
             For Each jsonSerie As JObject In jData
                 Dim newSerie As New serieName

@@ -105,7 +105,6 @@ Module api_theMovieDb
             wc.Headers("content-type") = "application/json"
             response = wc.DownloadData(genresURL)
             Dim jsonSearchResult As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(System.Text.Encoding.UTF8.GetString(response))
-            item = New Object
             item = jsonSearchResult.SelectToken("genres")
 
             ' Each entry of "genres" must be a JSON object. If "genres" is missing, the loop
@@ -165,7 +164,6 @@ Module api_theMovieDb
                     ' A reply without total_pages converts to 0, so the loop ends after this page.
                     total_pages = jsonSearchResult.SelectToken("total_pages")
 
-                    item = New Object
                     item = jsonSearchResult.SelectToken("results")
 
                     For Each result In item
@@ -437,9 +435,7 @@ Module api_theMovieDb
             wc.Headers("content-type") = "application/json"
             response = wc.DownloadData(trailersURL)
             Dim jsonSearchResult As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(System.Text.Encoding.UTF8.GetString(response))
-            Dim item As Object
-            item = New Object
-            item = jsonSearchResult.SelectToken("results")
+            Dim item As Object = jsonSearchResult.SelectToken("results")
 
             For Each result As Newtonsoft.Json.Linq.JObject In item
                 Dim temp_Trailers As New Trailers

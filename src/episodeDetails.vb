@@ -7,8 +7,7 @@ Public Class episodeDetails
     Private Sub bt_episodeImdb_Click(sender As Object, e As System.EventArgs) Handles bt_episodeImdb.Click
         If Not fileCommand.selectedSerieId = "" And Not fileCommand.selectedEpisode = _
             "" And Not fileCommand.selectedSeason = "" Then
-            Dim epi As New Episode
-            epi = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
+            Dim epi As Episode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
 
             If Not IsNothing(epi) Then
                 If Not epi.imdbId = "" Then
@@ -26,8 +25,7 @@ Public Class episodeDetails
     Private Sub lbl_saveEpComments_Click(sender As Object, e As System.EventArgs) Handles lbl_saveEpComments.Click
         If Not fileCommand.selectedSerieId = "" And Not fileCommand.selectedEpisode = "" And Not fileCommand.selectedSeason = "" Then
             Dim serie As Serie = fileCommand.getSerie(fileCommand.selectedSerieId)
-            Dim currentEpisode As New Episode
-            currentEpisode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
+            Dim currentEpisode As Episode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
             ' A selection that names no stored series or episode saves nothing.
             If IsNothing(serie) Or IsNothing(currentEpisode) Then Exit Sub
 
@@ -45,8 +43,7 @@ Public Class episodeDetails
 
     Private Sub pb_episodeBanner_Click(sender As Object, e As System.EventArgs) Handles pb_episodeBanner.Click
         If Not fileCommand.selectedSerieId = "" And Not fileCommand.selectedEpisode = "" And Not fileCommand.selectedSeason = "" Then
-            Dim Episode As New Episode
-            Episode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
+            Dim Episode As Episode = fileCommand.getEpisode(fileCommand.selectedSerieId, fileCommand.selectedSeason, fileCommand.selectedEpisode)
             If Not IsNothing(Episode) AndAlso Not IsNothing(Episode.filename) Then
                 If Not Episode.filename = "" Then
                     Try

@@ -162,12 +162,12 @@ Module fileCommand
                 If File.Exists(serieCfgPath & _tempSerieItem.id & ".cfg") Then
                     Try
                         .serieConfigFile = serieCfgPath & _tempSerieItem.id & ".cfg"
-                        If readLineTextFile(_tempSerieConfig.serieConfigFile, 1).ToLower = True.ToString.ToLower Then    'follow rss
+                        If readLineTextFile(_tempSerieConfig.serieConfigFile, 1).ToLower = "true" Then    'follow rss
                             .followRss = True
                         Else
                             .followRss = False
                         End If
-                        If readLineTextFile(_tempSerieConfig.serieConfigFile, 2).ToLower = True.ToString.ToLower Then    'show info
+                        If readLineTextFile(_tempSerieConfig.serieConfigFile, 2).ToLower = "true" Then    'show info
                             .showRssNotification = True
                         Else
                             .showRssNotification = False
@@ -232,13 +232,13 @@ Module fileCommand
             .RssNameSpace = ""
             .RssNameSpaceLink = ""
             Try
-                If readLineTextFile(fileConfig, 31).ToLower = True.ToString.ToLower Then    'follow RSS
+                If readLineTextFile(fileConfig, 31).ToLower = "true" Then    'follow RSS
                     .followRss = True
                 Else
                     .followRss = False
                 End If
 
-                If readLineTextFile(fileConfig, 34).ToLower = True.ToString.ToLower Then    'Show info Balloon
+                If readLineTextFile(fileConfig, 34).ToLower = "true" Then    'Show info Balloon
                     .showRssNotification = True
                 Else
                     .showRssNotification = False

@@ -38,7 +38,7 @@ Public Class formOptions
         For i = 1 To 24 Step 1
             cb_updateHours.Items.Add(i.ToString)
         Next
-        If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "True".ToLower Then
+        If readLineTextFile(fileConfig, 44).Split(";")(0).ToLower = "true" Then
             ckb_updateHours.Checked = True
         Else : ckb_updateHours.Checked = False
         End If
@@ -46,43 +46,43 @@ Public Class formOptions
 
 
         ckb_seeUpdatedSeries.Text = readLineTextFile(langPath, 48)
-        If readLineTextFile(fileConfig, 26).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 26).ToLower = "true" Then
             ckb_seeUpdatedSeries.Checked = True
         Else : ckb_seeUpdatedSeries.Checked = False
         End If
 
         ckb_minimizeToTray.Text = readLineTextFile(langPath, 80)
-        If readLineTextFile(fileConfig, 45).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 45).ToLower = "true" Then
             ckb_minimizeToTray.Checked = True
         Else : ckb_minimizeToTray.Checked = False
         End If
 
         ckb_getInternetImg.Text = readLineTextFile(langPath, 82)
-        If readLineTextFile(fileConfig, 47).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 47).ToLower = "true" Then
             ckb_getInternetImg.Checked = True
         Else : ckb_getInternetImg.Checked = False
         End If
 
         ckb_changeImages.Text = readLineTextFile(langPath, 88)
-        If readLineTextFile(fileConfig, 48).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 48).ToLower = "true" Then
             ckb_changeImages.Checked = True
         Else : ckb_changeImages.Checked = False
         End If
 
         ckb_checkSONews.Text = readLineTextFile(langPath, 93)
-        If readLineTextFile(fileConfig, 49).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 49).ToLower = "true" Then
             ckb_checkSONews.Checked = True
         Else : ckb_checkSONews.Checked = False
         End If
 
         ckb_checkForUpdates.Text = readLineTextFile(langPath, 129)
-        If readLineTextFile(fileConfig, 60).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 60).ToLower = "true" Then
             ckb_checkForUpdates.Checked = True
         Else : ckb_checkForUpdates.Checked = False
         End If
 
         ckb_rssActive.Text = readLineTextFile(langPath, 64)
-        If readLineTextFile(fileConfig, 27).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 27).ToLower = "true" Then
             ckb_rssActive.Checked = True
             pnl_rssSeries.Enabled = True
         Else : ckb_rssActive.Checked = False
@@ -133,7 +133,7 @@ Public Class formOptions
         ' Same as the series feed: the CheckedChanged handler runs here before
         ' tb_rssNewsUpdateTime is filled, so the news timer is enabled without its Interval being
         ' changed.
-        If readLineTextFile(fileConfig, 31).ToLower = "true".ToLower Then
+        If readLineTextFile(fileConfig, 31).ToLower = "true" Then
             ckb_rssNewsActive.Checked = True
             pnl_rssNews.Enabled = True
         Else : ckb_rssNewsActive.Checked = False
@@ -313,7 +313,7 @@ Public Class formOptions
             Dim keywords As String = InputBox("Insert other keywords to be appended to the series name, separated by ; (i.e: 1080p;xvid;AMAZON)")
             For Each serie As Serie In seriesList
                 Try
-                    Dim serieConfig As serieConfig = (getSerieConfig(serie.id))
+                    Dim serieConfig As serieConfig = getSerieConfig(serie.id)
                     writeLineTextFile(serieConfig.serieConfigFile, 1, "true")
                     writeLineTextFile(serieConfig.serieConfigFile, 2, "true")
                     writeLineTextFile(serieConfig.serieConfigFile, 3, "true")

@@ -98,7 +98,6 @@ Public Class form_addSeries
             For Each ser As serieName In tempSeriesName
                 If ser.seriesName = lb_seriesName.Text And check = False Then
                     serieId = ser.id
-                    Dim serName As String = lb_seriesName.Text
                 End If
             Next
             ' Duplicates are detected by id against seriesList, not by name.

@@ -19,8 +19,7 @@ Public Class frm_serieConfig
 
         serieObj = getSerie(selectedSerieId)
 
-        Dim serieConfig As New serieConfig
-        serieConfig = getSerieConfig(selectedSerieId)
+        Dim serieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
         ' Setting Checked here raises the CheckedChanged handlers below whenever the value differs
         ' from the default (unchecked). With a serie selected, each such change writes the value
@@ -71,8 +70,7 @@ Public Class frm_serieConfig
     ''' not keywords. The two keyword lines are written only here, not on each keystroke.
     ''' </summary>
     Private Sub lbl_SaveSerieRSS_Click(sender As Object, e As EventArgs) Handles lbl_SaveSerieRSS.Click
-        Dim serieConfig As New serieConfig
-        serieConfig = getSerieConfig(selectedSerieId)
+        Dim serieConfig As serieConfig = getSerieConfig(selectedSerieId)
 
         If Not IsNothing(tb_keywordsRss.Text) Then
             writeLineTextFile(serieConfig.serieConfigFile, 4, tb_keywordsRss.Text)
@@ -91,8 +89,7 @@ Public Class frm_serieConfig
     Private Sub ckb_serieArchived_CheckedChanged(sender As Object, e As EventArgs)
         If selectedSerieId = 0 Then
         Else
-            Dim SerieObj As New Serie
-            SerieObj = getSerie(selectedSerieId)
+            Dim SerieObj As Serie = getSerie(selectedSerieId)
             If sender.checked = True Then
                 SerieObj.arquived = "true"
             Else
@@ -105,8 +102,7 @@ Public Class frm_serieConfig
     Private Sub ckb_followRss_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_followRss.CheckedChanged
         If selectedSerieId = 0 Then
         Else
-            Dim serieConfig As New serieConfig
-            serieConfig = getSerieConfig(selectedSerieId)
+            Dim serieConfig As serieConfig = getSerieConfig(selectedSerieId)
             If sender.checked = True Then
                 writeLineTextFile(serieConfig.serieConfigFile, 1, "true")
                 pnl_rssConfig.Enabled = True
@@ -120,8 +116,7 @@ Public Class frm_serieConfig
     Private Sub ckb_showRssNotification_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_showRssNotification.CheckedChanged
         If selectedSerieId = 0 Then
         Else
-            Dim serieConfig As New serieConfig
-            serieConfig = getSerieConfig(selectedSerieId)
+            Dim serieConfig As serieConfig = getSerieConfig(selectedSerieId)
             If sender.checked = True Then
                 writeLineTextFile(serieConfig.serieConfigFile, 2, "true")
             Else
@@ -132,8 +127,7 @@ Public Class frm_serieConfig
 
     Private Sub lbl_editLink1_Click(sender As Object, e As EventArgs) Handles lbl_editLink1.Click
         If Not selectedSerieId = "" Then
-            Dim serieObj As New Serie
-            serieObj = getSerie(selectedSerieId)
+            Dim serieObj As Serie = getSerie(selectedSerieId)
             Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link1", serieObj.userLink1)
             ' An empty entry is an error only when no link is stored yet. With a stored link, an
             ' empty entry leaves it unchanged and nothing is written.
@@ -160,8 +154,7 @@ Public Class frm_serieConfig
 
     Private Sub lbl_editLink2_Click(sender As Object, e As EventArgs) Handles lbl_editLink2.Click
         If Not selectedSerieId = "" Then
-            Dim serieObj As New Serie
-            serieObj = getSerie(selectedSerieId)
+            Dim serieObj As Serie = getSerie(selectedSerieId)
             ' Same prompt and rules as Link 1, applied to userLink2.
             Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link2", serieObj.userLink2)
             If userInput = "" And serieObj.userLink2 = "" Then
@@ -215,8 +208,7 @@ Public Class frm_serieConfig
     Private Sub ckb_overrideSaveRun_CheckedChanged(sender As Object, e As EventArgs) Handles ckb_overrideSaveRun.CheckedChanged
         If selectedSerieId = 0 Then
         Else
-            Dim serieConfig As New serieConfig
-            serieConfig = getSerieConfig(selectedSerieId)
+            Dim serieConfig As serieConfig = getSerieConfig(selectedSerieId)
             If sender.checked = True Then
                 writeLineTextFile(serieConfig.serieConfigFile, 3, "true")
             Else

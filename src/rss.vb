@@ -445,8 +445,7 @@ Module rss
             For Each item As elementsAndCommands In rssItem.subElements
 
                 If item.elementValue.Contains("width=""1""") Or item.elementValue.Contains("height=""1""") Then
-                    Dim hideImage As String = item.elementValue.ToString
-                    hideImage = item.elementValue.Replace("width=""1""", "width=""0""")
+                    Dim hideImage As String = item.elementValue.Replace("width=""1""", "width=""0""")
                     hideImage = hideImage.Replace("height=""1""", "height=""0""")
                     item.elementValue = hideImage
                 End If

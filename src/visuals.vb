@@ -424,7 +424,6 @@ Module visuals
                 Dim bs As New Button
                 bs.Name = "bt_season" & actualSeason
                 bs.Tag = selectedSerieId
-                bs.Tag = selectedSerieId
                 bs.FlatStyle = FlatStyle.Flat
 
                 With bs
@@ -512,20 +511,18 @@ Module visuals
                 ' as the id. For example, "C:\SO\data\series\" is 18 long, so
                 ' "C:\SO\data\series\12345" gives "12345" and the file "...\12345\12345.xml". Byte
                 ' holds at most 255, and a longer root path throws OverflowException.
-                Dim len As Byte = CType(Application.StartupPath & "\data\series\", String).ToString.Length
+                Dim len As Byte = (Application.StartupPath & "\data\series\").Length
 
-                Dim longiturexml As String
                 Dim series() As String = Directory.GetDirectories(Application.StartupPath & "\data\series\")
                 For Each idPath As String In series
-                    longiturexml = idPath.ToString & "\" & idPath.Substring(len) & ".xml"
 
                     ' Folders without a matching <folder>\<folder>.xml are skipped silently but
                     ' still count in totalSeries.
-                    If File.Exists(idPath.ToString & "\" & idPath.Substring(len) & ".xml") Then
+                    If File.Exists(idPath & "\" & idPath.Substring(len) & ".xml") Then
                         Dim obj_serie As New Serie
 
 
-                        Dim reader As XmlReader = XmlReader.Create(idPath.ToString & "\" & idPath.Substring(len) & ".xml")
+                        Dim reader As XmlReader = XmlReader.Create(idPath & "\" & idPath.Substring(len) & ".xml")
                         Try
                             Dim series_xml = XElement.Load(reader)
                             For Each Item_Serie In series_xml.Elements()
@@ -1182,7 +1179,7 @@ Module visuals
                     'Color Text On Line
                     Dim serieTextColor As Color
                     serieTextColor = theme_panelSerie_normalTextColor
-                    If item.status.ToLower = "ended".ToLower Then
+                    If item.status.ToLower = "ended" Then
                         serieTextColor = theme_panelSerie_endedColor
                     End If
 
@@ -1350,8 +1347,8 @@ Module visuals
         ' completed handler adds nothing.
         If Not selectedSerieId = "" And Not selectedSeason = "" Then
 
-            Dim serie = getSerie(CType(selectedSerieId, String))
-            Dim sNumber = CType(selectedSeason, String)
+            Dim serie = getSerie(selectedSerieId)
+            Dim sNumber = selectedSeason
 
             With tempEpisodesPanels
 
@@ -1439,7 +1436,7 @@ Module visuals
                                     .ForeColor = theme_panelSerie_normalTextColor
                                     ' Any value other than "true" in any letter case shows as
                                     ' unseen.
-                                    If ep.viewed.ToLower = "true".ToLower Then
+                                    If ep.viewed.ToLower = "true" Then
                                         .Checked = True
                                         .CheckState = CheckState.Checked
                                     Else
@@ -1607,10 +1604,10 @@ Module visuals
     Public Sub upEp(serie As Serie)
         'Update EP
         For Each ep As Episode In serie.episodes
-            If ep.viewed.ToLower = "false".ToLower Then
+            If ep.viewed.ToLower = "false" Then
                 ' Only the first unseen episode in list order is marked seen, and it is saved
                 ' before the panel label is updated.
-                ep.viewed = "true".ToLower
+                ep.viewed = "true"
                 Exit For
             End If
         Next
