@@ -249,11 +249,11 @@ Public Class formOptions
         End If
     End Sub
     ''' <summary>
-    ''' Only a right-button double click opens testd.
+    ''' Only a right-button double click opens frm_errorLog.
     ''' </summary>
     Private Sub lbl_aboutSO_DoubleClick(sender As Object, e As MouseEventArgs) Handles lbl_aboutSO.DoubleClick
         If e.Button = MouseButtons.Right Then
-            testd.Show()
+            frm_errorLog.Show()
         End If
     End Sub
 

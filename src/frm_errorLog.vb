@@ -1,8 +1,8 @@
-Public Class testd
+Public Class frm_errorLog
 
 	Private logFilePath As String = Application.StartupPath + "\data\errorLog.txt"
 	Private logRefreshRate As Integer = 5
-	Private Sub testd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+	Private Sub frm_errorLog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 		tb_logFilePath.Text = logFilePath
 		ofd_logFile.FileName = logFilePath
 

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class testd
+Partial Class frm_errorLog
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -143,14 +143,14 @@ Partial Class testd
 		Me.bt_clearFileLog.Text = "Clear file"
 		Me.bt_clearFileLog.UseVisualStyleBackColor = True
 		'
-		'testd
+		'frm_errorLog
 		'
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(691, 716)
 		Me.Controls.Add(Me.Panel1)
 		Me.Controls.Add(Me.rtb_logFileDisplay)
-		Me.Name = "testd"
+		Me.Name = "frm_errorLog"
 		Me.Text = "ErrorLog"
 		Me.Panel1.ResumeLayout(False)
 		Me.Panel1.PerformLayout()
