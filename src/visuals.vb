@@ -174,7 +174,7 @@ Module visuals
             .bt_actorsImages.Text = readLineTextFile(langPath, 21)
             .bt_notifications.Text = readLineTextFile(langPath, 22)
 
-            If readLineTextFile(themePath, 8) Then
+            If theme_topMenu_iconsLeft Then
 
                 ' Each icon is scaled into a separate 15x15 copy and the loaded file image is
                 ' disposed, so the png file is not held open.
