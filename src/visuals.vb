@@ -249,7 +249,7 @@ Module visuals
             .bt_onTop.Text = readLineTextFile(langPath, 96)
 
 
-            If readLineTextFile(themePath, 8) Then
+            If theme_topMenu_iconsRight Then
 
                 Dim imgTemp7 As New Bitmap(themeImages & "7.png")
                 .bt_fileSystem.Image = New Bitmap(imgTemp7, 15, 15)

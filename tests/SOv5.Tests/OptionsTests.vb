@@ -42,6 +42,8 @@ Public Class OptionsTests
                 With Program.formColorPicker
                     .flp_mainBackColor.BackColor = Drawing.Color.FromArgb(255, 10, 20, 30)
                     .ckb_bottomBar_btBorders.Checked = True
+                    .ckb_topMenu_iconsLeft.Checked = False
+                    Main.bt_fileSystem.Image = Nothing
                     .bt_saveTheme.PerformClick()
                     ' The preview gives each button whose border box is ticked a border.
                     For Each box In {.ckb_topMenu_btBorders, .ckb_serieFilter_bt_border, .ckb_middleView_btBorders}
@@ -56,7 +58,10 @@ Public Class OptionsTests
                 Assert.Equal(35, after.Length)
                 Assert.Equal(Drawing.Color.FromArgb(255, 10, 20, 30).ToArgb.ToString, after(0))
                 Assert.Equal("true", after(34))
+                before(7) = "false"
                 Assert.Equal(before.Skip(1).Take(33), after.Skip(1).Take(33))
+                ' The right menu's icons follow their own switch, line 9, not the left menu's.
+                Assert.NotNull(Main.bt_fileSystem.Image)
                 Assert.Equal(Drawing.Color.FromArgb(255, 10, 20, 30).ToArgb, Main.tbl_main.BackColor.ToArgb)
                 Assert.True(theme_bottomBar_bt_border)
             End Sub)
