@@ -128,7 +128,7 @@ Public Class frm_serieConfig
     Private Sub lbl_editLink1_Click(sender As Object, e As EventArgs) Handles lbl_editLink1.Click
         If Not selectedSerieId = "" Then
             Dim serieObj As Serie = getSerie(selectedSerieId)
-            Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link1", serieObj.userLink1)
+            Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(fileConfig, 1) & ".txt", 33), "Link1", serieObj.userLink1)
             ' An empty entry is an error only when no link is stored yet. With a stored link, an
             ' empty entry leaves it unchanged and nothing is written.
             If userInput = "" And serieObj.userLink1 = "" Then
@@ -156,7 +156,7 @@ Public Class frm_serieConfig
         If Not selectedSerieId = "" Then
             Dim serieObj As Serie = getSerie(selectedSerieId)
             ' Same prompt and rules as Link 1, applied to userLink2.
-            Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(Application.StartupPath & "\data\SO2017.cfg", 1) & ".txt", 33), "Link2", serieObj.userLink2)
+            Dim userInput As String = InputBox(readLineTextFile(Application.StartupPath & "\data\lang\" & readLineTextFile(fileConfig, 1) & ".txt", 33), "Link2", serieObj.userLink2)
             If userInput = "" And serieObj.userLink2 = "" Then
                 showError("999", "Please insert a valid link!")
             Else

@@ -1382,21 +1382,21 @@ Module visuals
                 lblID.AutoSize = True
                 pnl_episodesBar.Controls.Add(lblID)
 
-                Dim lblAire = New Label
-                lblAire.Text = "    " & readLineTextFile(langPath, 13)
-                lblAire.BackColor = theme_panelSerie_backColor
-                lblAire.ForeColor = theme_panelSerie_normalTextColor
-                lblAire.Location = New Point(100, 10)
-                lblAire.AutoSize = True
-                pnl_episodesBar.Controls.Add(lblAire)
+                Dim lblAired = New Label
+                lblAired.Text = "    " & readLineTextFile(langPath, 13)
+                lblAired.BackColor = theme_panelSerie_backColor
+                lblAired.ForeColor = theme_panelSerie_normalTextColor
+                lblAired.Location = New Point(100, 10)
+                lblAired.AutoSize = True
+                pnl_episodesBar.Controls.Add(lblAired)
 
-                Dim lblNAme = New Label
-                lblNAme.Text = "      " & readLineTextFile(langPath, 14)
-                lblNAme.BackColor = theme_panelSerie_backColor
-                lblNAme.ForeColor = theme_panelSerie_normalTextColor
-                lblNAme.Location = New Point(185, 10)
-                lblNAme.AutoSize = True
-                pnl_episodesBar.Controls.Add(lblNAme)
+                Dim lblName = New Label
+                lblName.Text = "      " & readLineTextFile(langPath, 14)
+                lblName.BackColor = theme_panelSerie_backColor
+                lblName.ForeColor = theme_panelSerie_normalTextColor
+                lblName.Location = New Point(185, 10)
+                lblName.AutoSize = True
+                pnl_episodesBar.Controls.Add(lblName)
 
                 ' The header goes first so it sits at the top. Its name "flp_episodesBar" is what
                 ' the click handler excludes.
@@ -1408,8 +1408,7 @@ Module visuals
                     If ep.airedSeason = sNumber Then
 
                         Dim pnl_episodes = New Panel
-                        Dim pnl_episodesSD As Panel = pnl_episodes
-                        With pnl_episodesSD
+                        With pnl_episodes
                             ' actualEpisodeList is the 1-based row position within the season. It
                             ' is stored as Tag on the row and on each child. The click handler
                             ' compares this tag with airedEpisodeNumber, so the position stands in
